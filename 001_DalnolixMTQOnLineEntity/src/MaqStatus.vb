@@ -1,0 +1,42 @@
+''' <summary>
+''' Decodes a machine status byte: bits 0-1 hold the alarm, bit 2 FallaInst, bits 3-4 the process
+''' state, and bits 5-7 are ignored. Example: 21 = 16 + 4 + 1 gives Funcionando, Alarma and
+''' FallaInst.
+''' </summary>
+Public Class MaqStatus
+    Private m_Estado As Byte
+
+    Public Sub SetEstado(ByVal Value As Byte)
+        m_Estado = Value
+    End Sub
+
+    Public ReadOnly Property Proceso() As EMaqEdProceso
+        Get
+            ' A value of 3 in either two-bit field matches no enum member.
+            Return CType(((m_Estado >> 3) And 3), EMaqEdProceso)
+        End Get
+    End Property
+    Public ReadOnly Property Alarma() As EMaqEdAlarma
+        Get
+            Return CType((m_Estado And 3), EMaqEdAlarma)
+        End Get
+    End Property
+    Public ReadOnly Property FallaInst() As Boolean
+        Get
+            Return ((m_Estado And 4) <> 0)
+        End Get
+    End Property
+
+
+    Public Enum EMaqEdAlarma
+        Normal = 0
+        Alarma
+        Peligro
+    End Enum
+    Public Enum EMaqEdProceso
+        Indeterminada = 0
+        Parada
+        Funcionando
+    End Enum
+
+End Class
