@@ -32,11 +32,22 @@ Public Class MaqStatus
         Normal = 0
         Alarma
         Peligro
+        Ok = Normal
+        Atencion = Alarma
+        Si = Alarma
+        BajoSetAlarmas = Alarma
+        Inteligente = Peligro
+        BajoSetAlariarPeligro = Peligro
     End Enum
     Public Enum EMaqEdProceso
         Indeterminada = 0
         Parada
         Funcionando
+        Sin_Senal = Indeterminada
+        No = Parada
+        Ausente = Parada
+        Si = Funcionando
+        Presente = Funcionando
     End Enum
 
 End Class

@@ -42,6 +42,10 @@ End Class
     Diagnostico = 2
     Mantenimiento = 3
     Todos = 0
+    SinResolver = Comentario
+    Resuelto = Diagnostico
+    Reciclado = Mantenimiento
+    Todas = Todos
   End Enum
 
   Private m_Fecha As Date
@@ -336,6 +340,15 @@ End Class
     Rpm = 3
     Digital = 4
     Parametro = 5
+    SinDefinir = Vibraciones
+    AlarmaEnAnalogica = Vibraciones
+    Espectro = Espectral
+    AlarmaEnEspectro = Espectral
+    SinSignificado = Variable
+    AlarmaEnPunto = Variable
+    AlarmaEnRPM = Rpm
+    AlarmaEnDigital = Digital
+    AlarmaEnParametro = Parametro
   End Enum
   Public Enum EEstadoAlrMaq As Byte
     ''' <summary>
@@ -349,6 +362,13 @@ End Class
     LowLow = 4
     InstAlr = 5
     InstTrp = 6
+    AH_Normal = Normal
+    AH_High = High
+    AH_HighHigh = HighHigh
+    AH_Low = Low
+    AH_LowLow = LowLow
+    AP_AlrInst = InstAlr
+    AP_AlrTrp = InstTrp
   End Enum
 
   ''' <summary>
@@ -441,6 +461,10 @@ End Class
     Digital = 2
     Rpm = 3
     Instrumento = 4
+    EntradaDinamica = Dinamica
+    EntradaAnalogica = Analogica
+    EntradaDigital = Digital
+    EntradaRpm = Rpm
   End Enum
   Public Enum EEstadoAlrIst As Byte
     ''' <summary>
@@ -457,6 +481,20 @@ End Class
     AlimentacionBaja = 7
     AlimentacionMuyBaja = 8
     ErrorDeConfiguracion = 9
+    ValorFueraDeRango = FueraDeRango
+    EstadoVariableFueraDeRango = FueraDeRango
+    SensorDesconectado = SensorAbierto
+    FallaDeSensor = SensorAbierto
+    Shutdown = SensorAbierto
+    SensorConIndefinidos = SensorCorto
+    Hardware = SensorCorto
+    Warning = SensorCorto
+    EsperandoConexion = Desconexion
+    ErrorDeCheckSum = CheckSum
+    TiempoDeRefrescoAlr = TimeOut
+    ProblemasDeTimeOut = TimeOut
+    SensorMalConfigurado = ErrorDeConfiguracion
+    SensorMalCofigurado = ErrorDeConfiguracion
   End Enum
 
   Private m_Instrumento As String
@@ -1244,6 +1282,13 @@ End Class
 ''' Measuring point. Its system name comes from Numero and Direccion. It owns its dynamic
 ''' variables, analyses, parameters and PFrecCt entries, and it refers to an MEntradaRpm.
 ''' </summary>
+''' <summary>How a point's dynamic variable is processed (MVariableDinamica.Procesamiento).</summary>
+Public Enum EProcesamiento As Short
+  Normal = 0
+  Invertida = 1
+  VariableFase = 2
+End Enum
+
 <Serializable()> Public Class MEntradaPunto
   Inherits MEntrada
 
@@ -1298,6 +1343,12 @@ End Class
   ''' MEntradaPunto.MVariableDinamica, as Parametro does.
   ''' </summary>
   <Serializable()> Public Class MVariableDinamica
+    ''' <summary>The values of Procesamiento.</summary>
+    Public Enum Tipo As Short
+      Normal = EProcesamiento.Normal
+      Invertida = EProcesamiento.Invertida
+      VariableFase = EProcesamiento.VariableFase
+    End Enum
     Private m_Id As Integer
     Private m_Nombre As String
     Private m_Unidad As String

@@ -2,13 +2,13 @@ Partial Public Class FormEntRpm
 
 #Region " Properties "
 
-    Private m_MTQSrv As Dalnolix.MTQCliente.MTQServidor
+    Private m_MTQSrv As MTQServidor
     Private m_M As Dalnolix.MTQOnLine.Entity.Maquina
     Private m_ER As Dalnolix.MTQOnLine.Entity.MEntradaRpm
     Private m_Id As Integer
 
 
-    Public ReadOnly Property Servidor() As Dalnolix.MTQCliente.MTQServidor
+    Public ReadOnly Property Servidor() As MTQServidor
         Get
             Return m_MTQSrv
         End Get
@@ -36,7 +36,7 @@ Partial Public Class FormEntRpm
 
 #Region " Constructor "
 
-    Public Sub New(ByVal MTQSrv As Dalnolix.MTQCliente.MTQServidor, ByVal ER As Dalnolix.MTQOnLine.Entity.MEntradaRpm, ByVal M As Dalnolix.MTQOnLine.Entity.Maquina)
+    Public Sub New(ByVal MTQSrv As MTQServidor, ByVal ER As Dalnolix.MTQOnLine.Entity.MEntradaRpm, ByVal M As Dalnolix.MTQOnLine.Entity.Maquina)
         MyBase.New()
 
         'Llamada necesaria para el diseñador.

@@ -465,7 +465,6 @@ Partial Public Class FormMain
 #End Region
 
 #Region " Inicializaciones "
-    Private Const ANCHO_COL_FECHA As Integer = 200
 
     Private Sub PanelAlarmasActualizarAnchoColumnas()
         Me.LV_Alarmas.Columnas(0).Width = ANCHO_COL_FECHA

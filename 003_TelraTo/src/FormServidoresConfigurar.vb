@@ -24,7 +24,7 @@ Public Class FormServidoresConfigurar
     Private Shared m_Vista As View = View.Details
     Private m_Change As Boolean = False
     Private Sub FormServidores_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim Servidor As NORREREXOnLine.Entity.Servidor
+        Dim Servidor As Servidor
         For Each Servidor In ServidorService.Servidores
             LV_Servidores.Items.Add(New ServidorItem(Servidor))
         Next

@@ -1218,6 +1218,9 @@ Public Class ScreenViewer
             m_sf.Trimming = StringTrimming.EllipsisCharacter
             m_sf.FormatFlags = StringFormatFlags.LineLimit
         End Sub
+        Public Sub New(ByVal Texto0 As String, ByVal Texto1 As String, ByVal Texto2 As String)
+            Me.New(New String() {Texto0, Texto1, Texto2})
+        End Sub
         Public Sub New(ByVal Textos() As String, ByVal ForeColor As System.Drawing.Color, ByVal BackColor As System.Drawing.Color)
             m_Textos = Textos
             m_ForeColor = ForeColor : m_BackColor = BackColor
