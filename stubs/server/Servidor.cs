@@ -94,7 +94,9 @@ namespace MonitorStandIn
 
 		void Registrar(Alarma a)
 		{
-			Alarmas.Add(a);
+			int i = Alarmas.Count;   // kept in date order (the first scan goes machine by machine)
+			while (i > 0 && Alarmas[i - 1].Fecha > a.Fecha) i--;
+			Alarmas.Insert(i, a);
 			if (Alarmas.Count > MaxAlarmas) Alarmas.RemoveRange(0, Alarmas.Count - MaxAlarmas);
 			if (m_EnVivo)
 				Log((a.Instrumento ? "falla de instrumento: " : "alarma: ") + a.Maquina.Nombre + " / " + a.Senal.NombreAlarma +
