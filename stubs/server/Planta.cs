@@ -193,8 +193,8 @@ namespace MonitorStandIn
 			int proceso = 0;
 			if (Condiciones.Count > 0)
 			{
-				bool todas = Condiciones.All(c => c.Cumple(t, Periodo)), alguna = Condiciones.Any(c => c.Cumple(t, Periodo));
-				proceso = (TipoProceso == 0 ? todas : alguna) ? 2 : 1;
+				bool presente = TipoProceso == 0 ? Condiciones.All(c => c.Cumple(t, Periodo)) : Condiciones.Any(c => c.Cumple(t, Periodo));
+				proceso = presente ? 2 : 1;
 			}
 			return (byte)(alarma | (falla ? 4 : 0) | proceso << 3);
 		}
