@@ -5,22 +5,27 @@ using System.Security;
 
 internal static partial class Module
 {
+	[DllImport("msvcrt.dll", EntryPoint = "??2@YAPAXI@Z")]
 	[MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
 	[SuppressUnmanagedCodeSecurity]
 	public static extern unsafe void* @new(uint size);
 
+	[DllImport("msvcrt.dll", EntryPoint = "??3@YAXPAX@Z")]
 	[MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
 	[SuppressUnmanagedCodeSecurity]
 	public static extern unsafe void delete(void* ptr);
 
+	[DllImport("ws2_32.dll")]
 	[MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
 	[SuppressUnmanagedCodeSecurity]
 	public static extern int closesocket(uint socketHandle);
 
+	[DllImport("ws2_32.dll")]
 	[MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
 	[SuppressUnmanagedCodeSecurity]
 	public static extern int shutdown(uint socketHandle, int how);
 
+	[DllImport("ws2_32.dll")]
 	[MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
 	[SuppressUnmanagedCodeSecurity]
 	public static extern unsafe int send(uint socketHandle, sbyte* buffer, int length, int flags);
@@ -29,6 +34,7 @@ internal static partial class Module
 	[SuppressUnmanagedCodeSecurity]
 	public static extern unsafe sbyte* strncpy(sbyte* destination, sbyte* source, uint count);
 
+	[DllImport("ws2_32.dll")]
 	[MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
 	[SuppressUnmanagedCodeSecurity]
 	public static extern unsafe int recv(uint socketHandle, sbyte* buffer, int length, int flags);
@@ -37,22 +43,27 @@ internal static partial class Module
 	[SuppressUnmanagedCodeSecurity]
 	public static extern unsafe uint strlen(sbyte* text);
 
+	[DllImport("ws2_32.dll")]
 	[MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
 	[SuppressUnmanagedCodeSecurity]
 	public static extern unsafe int connect(uint socketHandle, sockaddr* address, int addressLength);
 
+	[DllImport("ws2_32.dll")]
 	[MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
 	[SuppressUnmanagedCodeSecurity]
 	public static extern ushort htons(ushort value);
 
+	[DllImport("ws2_32.dll")]
 	[MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
 	[SuppressUnmanagedCodeSecurity]
 	public static extern unsafe hostent* gethostbyname(sbyte* name);
 
+	[DllImport("kernel32.dll")]
 	[MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
 	[SuppressUnmanagedCodeSecurity]
 	public static extern unsafe void InitializeCriticalSection(_RTL_CRITICAL_SECTION* section);
 
+	[DllImport("kernel32.dll")]
 	[MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
 	[SuppressUnmanagedCodeSecurity]
 	public static extern unsafe void DeleteCriticalSection(_RTL_CRITICAL_SECTION* section);
@@ -61,18 +72,22 @@ internal static partial class Module
 	[SuppressUnmanagedCodeSecurity]
 	public static extern unsafe int CloseHandle(void* ptr);
 
+	[DllImport("kernel32.dll")]
 	[MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
 	[SuppressUnmanagedCodeSecurity]
 	public static extern unsafe void LeaveCriticalSection(_RTL_CRITICAL_SECTION* section);
 
+	[DllImport("kernel32.dll")]
 	[MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
 	[SuppressUnmanagedCodeSecurity]
 	public static extern unsafe void EnterCriticalSection(_RTL_CRITICAL_SECTION* section);
 
+	[DllImport("ws2_32.dll")]
 	[MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
 	[SuppressUnmanagedCodeSecurity]
 	public static extern uint socket(int addressFamily, int type, int protocol);
 
+	[DllImport("ws2_32.dll")]
 	[MethodImpl(MethodImplOptions.Unmanaged | MethodImplOptions.PreserveSig)]
 	[SuppressUnmanagedCodeSecurity]
 	public static extern unsafe int WSAStartup(ushort version, WSAData* data);
@@ -119,7 +134,7 @@ internal static partial class Module
 		sbyte* data = (sbyte*)((nint)service + 358);
 		_RTL_CRITICAL_SECTION* section = (_RTL_CRITICAL_SECTION*)((nint)service + 12);
 		r* root = (r*)((nint)service + 36);
-		if (recv((uint)(*(int*)service), header, 14, 0) != 14)
+		if (ReceiveAll(service, header, 14) != 14)
 		{
 			return;
 		}
@@ -262,7 +277,7 @@ internal static partial class Module
 			{
 				break;
 			}
-			if (recv((uint)(*(int*)service), header, 14, 0) != 14)
+			if (ReceiveAll(service, header, 14) != 14)
 			{
 				break;
 			}
