@@ -53,7 +53,7 @@
  * 720711170 GetUsrPermiso  str UserName, str PassWord        i32 UserPermisos (0 = none/invalid)
  * 720711171 GetServerTime  (none)                            time Ahora
  * Sent by the server unasked (this client has no request for them):
- * 720711168 EstadoDeVariables  nComando = MIndex: i16 n, n x u8 VarStatus in VALUES order
+ * 720711168 EstadoDeVariables  i16 MIndex, i16 n, n x u8 VarStatus in VALUES order
  *                     (analog, digital, rpm, then per point its variables and parameters).
  * 720711155 Analisis, 720711158 MascaraEspectral, 720711161 SetMascaraEspectral: accepted and
  *                     skipped (the screens show no spectra).
@@ -92,8 +92,10 @@
  * entity classes decode them.
  * A reply that does not parse ends the receive loop, and so the session (OnLoggOut ConnectionLost).
  * ------------------------------------------------------------------------------------------
- * Threads: LoggIn returns at once; a session thread connects, logs in, raises OnLoggIn and then
- * runs Module.ReceiveLoop. Every event is raised on that thread.
+ * Threads: LoggIn returns at once (and does nothing while a session runs); a session thread
+ * connects, logs in, raises OnLoggIn and then runs Module.ReceiveLoop. Every event is raised on
+ * that thread. A refused or failed login raises OnLoggIn(result) and OnLoggOut(result); a lost
+ * connection OnLoggIn(ConnectionLost) and OnLoggOut(ConnectionLost); LoggOut OnLoggOut(OK).
  */
 using System;
 using System.Diagnostics;

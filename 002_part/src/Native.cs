@@ -2,6 +2,9 @@ using System.Runtime.InteropServices;
 
 namespace Dalnolix.MTQOnLine
 {
+	/// <summary>The unmanaged block of one session, laid out at the offsets Module.cs reads:
+	/// the socket (-1 when closed), the critical section that guards the replies, the GCHandle of
+	/// the MTQService, the header and payload buffers of the receive loop and a status word.</summary>
 	[StructLayout(LayoutKind.Explicit, Size = 262600)]
 	public struct MTQUMService
 	{
@@ -14,9 +17,11 @@ namespace Dalnolix.MTQOnLine
 	}
 }
 
+/// <summary>Windows' 32-bit CRITICAL_SECTION size; the Mono stand-in keeps a mutex pointer in it.</summary>
 [StructLayout(LayoutKind.Sequential, Size = 24)]
 public struct _RTL_CRITICAL_SECTION { }
 
+/// <summary>A GCHandle kept as an int (Module.InitRoot).</summary>
 [StructLayout(LayoutKind.Sequential, Size = 4)]
 public struct r { }
 
@@ -46,6 +51,7 @@ public struct WSAData
 
 internal static partial class Module
 {
+	/// <summary>Destructor of the block: closes the socket, deletes the critical section, frees the handle.</summary>
 	public static unsafe void z(Dalnolix.MTQOnLine.MTQUMService* service)
 	{
 		CloseConnection(service);

@@ -159,7 +159,7 @@ namespace DalnolixMTQOnLine.Tests
 			Assert.Equal(1, (int)m_S.Maquinas[1].Estado.Proceso);
 
 			// Unasked variable states, then a server time to know they were taken.
-			m_P.Send(EST_VARIABLES, 7, 0, w => { w.Write((short)7); w.Write((short)2); w.Write((byte)128); w.Write((byte)0); });
+			m_P.Send(EST_VARIABLES, 0, 0, w => { w.Write((short)7); w.Write((short)2); w.Write((byte)128); w.Write((byte)0); });
 			m_S.GetServerTime(4);
 			m_P.Read(HORA);
 			m_P.Send(HORA, 0, 4, w => w.Write(T(Ahora)));
