@@ -27,7 +27,7 @@ Public Class ScreenViewer
   End Set
   End Property
 
-  Private m_Items As ColeccionDeScreenItems
+  Private m_Items As New ColeccionDeScreenItems
   Public ReadOnly Property Items As ColeccionDeScreenItems
   Get
     Return m_Items
