@@ -44,10 +44,11 @@ Public Class MaqStatus
         Parada
         Funcionando
         Sin_Senal = Indeterminada
-        No = Parada
         Ausente = Parada
-        Si = Funcionando
         Presente = Funcionando
+        ' The group map's names: No shows the process-present text, Si the process-absent one.
+        No = Funcionando
+        Si = Parada
     End Enum
 
 End Class
