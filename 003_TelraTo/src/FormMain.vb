@@ -44,8 +44,8 @@ Partial Public Class FormMain
     Private Declare Function ShellExecuteEx Lib "shell32.dll" Alias "ShellExecuteExA" (ByRef lpExecInfo As SHELLEXECUTEINFO) As Boolean
     Private Declare Function GetExitCodeProcess Lib "kernel32.dll" (ByVal hProcess As Int32, ByRef lpExitCode As Int32) As Boolean
 
-    Private Declare Function FindWindow Lib "user32.dll" Alias "FindWindowA" (ByRef lpClassName As String, ByRef lpWindowName As String) As Int32
-    Private Declare Function MessageBox Lib "user32.dll" Alias "MessageBoxA" (ByVal hWnd As Int32, ByRef Text As String, ByRef Caption As String, ByVal Type As Int32) As Int32
+    Private Declare Function FindWindow Lib "user32.dll" Alias "FindWindowA" (ByVal lpClassName As IntPtr, ByVal lpWindowName As String) As Int32
+    Private Declare Function MessageBox Lib "user32.dll" Alias "MessageBoxA" (ByVal hWnd As Int32, ByVal Text As String, ByVal Caption As String, ByVal Type As Int32) As Int32
 
     Private Const WM_SYSCOMMAND As Int32 = &H112
     Private Const WM_NCLBUTTONDOWN As Int32 = &HA1
@@ -84,7 +84,7 @@ Partial Public Class FormMain
     ' Atributos del Sonido de Alarma
     ' ==============================
     Private Declare Function SpkrBeep Lib "kernel32.dll" Alias "Beep" (ByVal dwFreq As Int32, ByVal dwDuration As Int32) As Boolean
-    Private Declare Function CreateEvent Lib "kernel32" Alias "CreateEventA" (ByVal lpEventAttributes As IntPtr, ByVal bManualReset As Boolean, ByVal bInitialState As Boolean, ByRef lpName As String) As Int32
+    Private Declare Function CreateEvent Lib "kernel32" Alias "CreateEventA" (ByVal lpEventAttributes As IntPtr, ByVal bManualReset As Boolean, ByVal bInitialState As Boolean, ByVal lpName As IntPtr) As Int32
     Private Declare Function SetEvent Lib "kernel32" (ByVal hEvent As Int32) As Boolean
     Private Declare Function ResetEvent Lib "kernel32" (ByVal hEvent As Int32) As Boolean
 
@@ -95,7 +95,7 @@ Partial Public Class FormMain
     Private Declare Function WaitForMultipleObjects Lib "kernel32" (ByVal nCount As Int32, ByVal lpHandles() As Int32, ByVal fWaitAll As Boolean, ByVal dwMilliseconds As Int32) As Int32
     Private Declare Function WaitForMultipleObjects Lib "kernel32" (ByVal nCount As Int32, ByVal lpHandles As IntPtr, ByVal fWaitAll As Boolean, ByVal dwMilliseconds As Int32) As Int32
 
-    Private Declare Function CreateWaitableTimer Lib "kernel32.dll" Alias "CreateWaitableTimerA" (ByVal lpTimerAttributes As IntPtr, ByVal bManualReset As Boolean, ByRef lpTimerName As String) As Int32
+    Private Declare Function CreateWaitableTimer Lib "kernel32.dll" Alias "CreateWaitableTimerA" (ByVal lpTimerAttributes As IntPtr, ByVal bManualReset As Boolean, ByVal lpTimerName As IntPtr) As Int32
     ''' <summary>
     ''' A negative lpDueTime is relative and counted in 100 ns units. For example, -10000000 means
     ''' one second from now, while a positive value is an absolute FILETIME.
