@@ -16,7 +16,7 @@ namespace MonitorStandIn
 			string archivo = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "planta.xml");
 			int puerto = 0;
 			foreach (string a in args)
-				if (!int.TryParse(a, out puerto)) archivo = a;
+				if (int.TryParse(a, out int n)) puerto = n; else archivo = a;
 			Planta planta;
 			try { planta = Planta.Cargar(archivo); }
 			catch (Exception ex) { Console.Error.WriteLine(archivo + ": " + ex.Message); return 1; }
