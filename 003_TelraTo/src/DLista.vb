@@ -645,6 +645,8 @@ Partial Public Class DLista
         ' The bar shows only when the items don't all fit. With 8 rows per page it appears from 9
         ' items on, when Maximum is 8.
         If SB_Scroll.LargeChange <= SB_Scroll.Maximum Then
+            ' Placed here too: Mono does not follow the anchors of a hidden control.
+            SB_Scroll.SetBounds(Width - SB_Scroll.Width - 2, CH_HEIGHT + 1, SB_Scroll.Width, Height - CH_HEIGHT - 3)
             SB_Scroll.Visible = True
             Return True
         End If

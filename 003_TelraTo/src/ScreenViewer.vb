@@ -966,7 +966,7 @@ Public Class ScreenViewer
       Rw = Math.Max(Rw, CW1 + CW2)
       m_W1 = Rw - CW2
 
-      Return New Size(Rw + 8, Rn * Rh + 4)
+      Return New Size(Rw + 8, Rn * Rh + 6)
     End Function
 
 
