@@ -174,9 +174,9 @@ Public Class FormFiltroAlarma
             If diffSegundos < 0 Then
                 Me.Activate()
                 MsgService.ShowMsg("Msg_FiltroAlrma1", vbCritical)
-                ' Clearing DialogResult keeps the dialog open, which B_Aceptar's OK result would
-                ' otherwise close.
-                Me.DialogResult = DialogResult.None
+                ' The dialog stays open: B_Aceptar carries no DialogResult (under Mono setting one
+                ' closes the dialog at once), so only a valid filter sets OK below.
+                Exit Sub
             End If
         Else
             ' Preset ranges end one second after the server time, and the start is measured back
@@ -205,6 +205,7 @@ Public Class FormFiltroAlarma
                     m_Desde = m_Hasta.AddMonths(-3)
             End Select
         End If
+        Me.DialogResult = DialogResult.OK
 
     End Sub
 
