@@ -75,6 +75,11 @@ Friend Class FormTendenciasSelect
         End If
     End Sub
 
+    Private Sub LV_Vars_ItemChecked(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckedEventArgs) Handles LV_Vars.ItemChecked
+        ' Mono's ListView ignores a NewValue changed in ItemCheck, so an eleventh tick is undone here.
+        If e.Item.Checked AndAlso GetCantidadDeItems() > 10 Then e.Item.Checked = False
+    End Sub
+
     Private Function GetCantidadDeItems() As Integer
         Dim Itm As VarItem
 
