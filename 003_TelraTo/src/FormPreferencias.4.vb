@@ -72,7 +72,7 @@ Partial Public Class FormPreferencias
         ElseIf e.Index = 1 Then
             lapiz.DashStyle = DashStyle.Dash
         ElseIf e.Index = 2 Then
-            lapiz.DashStyle = DashStyle.DashDot
+            lapiz.DashStyle = DashStyle.Dot
         Else
             Exit Sub
         End If
@@ -95,7 +95,7 @@ Partial Public Class FormPreferencias
         ElseIf e.Index = 1 Then
             lapiz.DashStyle = DashStyle.Dash
         ElseIf e.Index = 2 Then
-            lapiz.DashStyle = DashStyle.DashDot
+            lapiz.DashStyle = DashStyle.Dot
         Else
             Exit Sub
         End If
@@ -116,7 +116,7 @@ Partial Public Class FormPreferencias
         ElseIf e.Index = 1 Then
             lapiz.DashStyle = DashStyle.Dash
         ElseIf e.Index = 2 Then
-            lapiz.DashStyle = DashStyle.DashDot
+            lapiz.DashStyle = DashStyle.Dot
         Else
             Exit Sub
         End If
@@ -200,7 +200,7 @@ Partial Public Class FormPreferencias
     End Sub
 
     ''' <summary>
-    ''' Inverse of the index mapping used in Load: 0 gives Solid, 1 gives Dash, 2 gives DashDot. Any
+    ''' Inverse of the index mapping used in Load: 0 gives Solid, 1 gives Dash, 2 gives Dot. Any
     ''' other index, including -1 when nothing is selected, is saved as Solid.
     ''' </summary>
     Private Function setEstilo(ByVal stl As Integer) As DashStyle
@@ -208,7 +208,7 @@ Partial Public Class FormPreferencias
             Case 1
                 Return Drawing2D.DashStyle.Dash
             Case 2
-                Return Drawing2D.DashStyle.DashDot
+                Return Drawing2D.DashStyle.Dot
             Case Else
                 Return Drawing2D.DashStyle.Solid
         End Select
