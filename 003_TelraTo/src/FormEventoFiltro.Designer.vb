@@ -338,7 +338,6 @@ Partial Public Class FormEventoFiltro
         Me.B_Aceptar.AccessibleName = rm.GetString("B_Aceptar.AccessibleName")
         Me.B_Aceptar.Anchor = CType(rm.GetObject("B_Aceptar.Anchor"), System.Windows.Forms.AnchorStyles)
         Me.B_Aceptar.BackgroundImage = CType(rm.GetObject("B_Aceptar.BackgroundImage"), System.Drawing.Image)
-        Me.B_Aceptar.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.B_Aceptar.Dock = CType(rm.GetObject("B_Aceptar.Dock"), System.Windows.Forms.DockStyle)
         Me.B_Aceptar.Enabled = CType(rm.GetObject("B_Aceptar.Enabled"), Boolean)
         Me.B_Aceptar.FlatStyle = CType(rm.GetObject("B_Aceptar.FlatStyle"), System.Windows.Forms.FlatStyle)

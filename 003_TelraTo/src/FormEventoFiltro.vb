@@ -133,9 +133,8 @@ Partial Public Class FormEventoFiltro
             If sec < 0 Then
                 Me.Activate()
                 MsgService.ShowMsg("Msg_EventoFiltro1", MsgBoxStyle.Critical)
-                ' Aceptar carries DialogResult.OK, so without resetting it here the dialog would
-                ' still close with the rejected range.
-                Me.DialogResult = Windows.Forms.DialogResult.None
+                ' Aceptar has no DialogResult of its own (under Mono a button's OK closes the dialog
+                ' even when reset here), so the dialog stays open with the rejected range.
                 Exit Sub
             End If
         Else
@@ -162,6 +161,7 @@ Partial Public Class FormEventoFiltro
                     m_Desde = m_Hasta.AddMonths(-3)
             End Select
         End If
+        Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
 
