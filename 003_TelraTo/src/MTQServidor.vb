@@ -109,7 +109,8 @@ Public Class MTQServidor
                 ' Set before LoggIn so the following ticks do not start a second login while this
                 ' one is pending.
                 m_CxStatus = EstadoDeConexion.Conectando
-                m_MTQService.LoggIn(m_Servidor.Usuario, m_Servidor.Password, m_Servidor.HostName, CShort(m_Servidor.HostPort))
+                ' The port travels as the 16 bits of a Short: ports above 32767 become negative there.
+                m_MTQService.LoggIn(m_Servidor.Usuario, m_Servidor.Password, m_Servidor.HostName, CShort(m_Servidor.HostPort << 16 >> 16))
             End If
 
             ' Cleared while disconnected so that the first server time after reconnecting sets the
