@@ -11,7 +11,8 @@ Public Class StandIn
     Private ReadOnly P As Process
 
     Public Sub New()
-        ' A free port the Int16 of MTQService.LoggIn takes (CShort in MotorDeConexion).
+        ' A free port below Linux's ephemeral range (32768 on); higher ports work too (MotorDeConexion
+        ' passes them to MTQService.LoggIn as the 16 bits of a Short).
         Dim R As New Random
         Do
             Port = R.Next(20000, 32000)
