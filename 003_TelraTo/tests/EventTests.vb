@@ -43,7 +43,7 @@ Public Class EventTests
         Private WithEvents Reloj As New Timer With {.Interval = 50}
 
         Sub New(Usuario As String, Clave As String)
-            Dim Puerto As Integer = 20000 + Environment.TickCount Mod 12000   ' under 32768: HostPort goes out as a Short
+            Dim Puerto As Integer = 20000 + Environment.TickCount Mod 12000   ' below the ephemeral range
             Do While IPGlobalProperties.GetIPGlobalProperties().GetActiveTcpListeners().Any(Function(X) X.Port = Puerto)
                 Puerto += 1
             Loop
