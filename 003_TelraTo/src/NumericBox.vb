@@ -1,7 +1,8 @@
 Imports System.Globalization
 
 ''' <summary>
-''' A TextBox that holds a Decimal between Minimum and Maximum. The text is shown with DecimalPlaces
+''' A TextBox that holds a Decimal. A Value set in code is kept between Minimum and Maximum; a typed
+''' one is taken as it is, for the form's own checks. The text is shown with DecimalPlaces
 ''' decimals, or with DigitosSig significant digits when DigitosSigEnable is set. With NullEnable an
 ''' empty text means NullValue, which shows as NullText. With UpDownEnable the Up and Down keys add
 ''' or take Increment. ValueChanged is raised whenever Value changes, typed or set.
@@ -154,8 +155,6 @@ Public Class NumericBox
         If m_NullEnable AndAlso MyBase.Text.Trim() = "" Then
             Valor = m_NullValue
         ElseIf Not Decimal.TryParse(MyBase.Text, NumberStyles.Number, CultureInfo.CurrentCulture, Valor) Then
-            Return
-        ElseIf Valor < m_Minimum OrElse Valor > m_Maximum Then
             Return
         End If
         If Valor <> m_Value Then

@@ -339,12 +339,12 @@ Public Class ScreenViewer
     Dim rectItem As Rectangle = New Rectangle(0, 0, ItemMaxSize.Width, ItemMaxSize.Height)
 
     For Each Gi As ScreenItem In m_Items
-      ' Without ItemSymSize each box gets its own measured size, but the column count above still
-      ' comes from the largest box.
+      ' Without ItemSymSize each box gets its own measured size, but the grid cells (the column
+      ' count and the steps) still come from the largest box, so boxes never overlap.
       If (Not m_ItemSymSize) Then
-        ItemMaxSize = Gi.GetItemSize(g, m_ItemFont)
-        rectItem.Width = Math.Max(ItemMaxSize.Width, m_ItemMinSize.Width)
-        rectItem.Height = Math.Max(ItemMaxSize.Height, m_ItemMinSize.Height)
+        Dim Propio As Size = Gi.GetItemSize(g, m_ItemFont)
+        rectItem.Width = Math.Max(Propio.Width, m_ItemMinSize.Width)
+        rectItem.Height = Math.Max(Propio.Height, m_ItemMinSize.Height)
       End If
       ' A fixed position is a fraction of the area with the box centred on it. For example, 0.5
       ' across 400 with a box 80 wide puts the box at X = 160.
@@ -355,20 +355,20 @@ Public Class ScreenViewer
         If (m_ItemCenter) Then
           ' Spreads the spare width evenly over ItemW + 1 gaps, at least 10. For example, 400 wide
           ' with 4 boxes of 80 gives gaps of 16.
-          Dim xx As Single = Math.Max((R.Width - ItemW * rectItem.Width) / (ItemW + 1), 10.0)
+          Dim xx As Single = Math.Max((R.Width - ItemW * ItemMaxSize.Width) / (ItemW + 1), 10.0)
           Dim yy As Single
           ' When the rows do not fit, gaps fall back to MARGEN and the grid runs past the bottom
           ' instead of using a negative gap.
           If (ItemH > ItemN) Then
             yy = MARGEN
           Else
-            yy = (R.Height - ItemH * rectItem.Height) / (ItemH + 1)
+            yy = (R.Height - ItemH * ItemMaxSize.Height) / (ItemH + 1)
           End If
-          rectItem.X = R.X + xx + fila * (rectItem.Width + xx)
-          rectItem.Y = R.Y + yy + columna * (rectItem.Height + yy)
+          rectItem.X = R.X + xx + fila * (ItemMaxSize.Width + xx)
+          rectItem.Y = R.Y + yy + columna * (ItemMaxSize.Height + yy)
         Else
-          rectItem.X = R.X + MARGEN + fila * (rectItem.Width + MARGEN)
-          rectItem.Y = R.Y + MARGEN + columna * (rectItem.Height + MARGEN)
+          rectItem.X = R.X + MARGEN + fila * (ItemMaxSize.Width + MARGEN)
+          rectItem.Y = R.Y + MARGEN + columna * (ItemMaxSize.Height + MARGEN)
         End If
 
         ' fila advances across and columna down, in collection order.
