@@ -1285,8 +1285,7 @@ End Class
 ''' <summary>How a point's dynamic variable is processed (MVariableDinamica.Procesamiento).</summary>
 Public Enum EProcesamiento As Short
   Normal = 0
-  Invertida = 1
-  VariableFase = 2
+  VariableFase = 1
 End Enum
 
 <Serializable()> Public Class MEntradaPunto
@@ -1343,11 +1342,13 @@ End Enum
   ''' MEntradaPunto.MVariableDinamica, as Parametro does.
   ''' </summary>
   <Serializable()> Public Class MVariableDinamica
-    ''' <summary>The values of Procesamiento.</summary>
+    ''' <summary>
+    ''' The values of Procesamiento as the history chart names them: Invertida is a phase variable,
+    ''' whose values wrap at 360.
+    ''' </summary>
     Public Enum Tipo As Short
       Normal = EProcesamiento.Normal
-      Invertida = EProcesamiento.Invertida
-      VariableFase = EProcesamiento.VariableFase
+      Invertida = EProcesamiento.VariableFase
     End Enum
     Private m_Id As Integer
     Private m_Nombre As String

@@ -685,9 +685,9 @@ Public Class PanelMaquina
                     Id.VarIndex = CShort(m_M.EntradasPuntos.IndexOf(EP))
                     Id.Tipo = MTQService.VarTipo.Dinamica
                     Id.VarSubIndex = CShort(m_M.EntradasPuntos(Id.VarIndex).Variables.IndexOf(VD))
-                    ' The last but one argument (modulo 360) is True only for phase variables, as in
-                    ' the real-time trend.
-                    P_Historicos.AgregarVariable(Id, T.Nombre, T.Unidad, T.KUnidad, T.ColorIdx, VD.AlrCfg.RangoMin, VD.AlrCfg.RangoMax, VD.Procesamiento = MEntradaPunto.MVariableDinamica.Tipo.VariableFase, False)
+                    ' The last but one argument is True only for dynamic variables whose
+                    ' processing is Invertida.
+                    P_Historicos.AgregarVariable(Id, T.Nombre, T.Unidad, T.KUnidad, T.ColorIdx, VD.AlrCfg.RangoMin, VD.AlrCfg.RangoMax, VD.Procesamiento = MEntradaPunto.MVariableDinamica.Tipo.Invertida, False)
 
                 ElseIf TypeOf (T) Is PanelTendencias.TrendAnl Then
 
