@@ -9,6 +9,7 @@ Public Class StandIn
     Implements IDisposable
     Public ReadOnly Port As Integer
     Private ReadOnly P As Process
+    Private ReadOnly Salida As New Concurrent.ConcurrentQueue(Of String)
 
     Public Sub New()
         ' A free port below Linux's ephemeral range (32768 on); higher ports work too (MotorDeConexion
@@ -26,10 +27,20 @@ Public Class StandIn
         While Not IO.Directory.Exists(IO.Path.Combine(D.FullName, "stubs")) : D = D.Parent : End While
         Dim Listo As New Threading.ManualResetEvent(False)
         P = New Process With {.StartInfo = New ProcessStartInfo("mono", """" & IO.Path.Combine(D.FullName, "stubs/server/bin/Debug/net48/MonitorStandIn.exe") & """ " & Port) With {.UseShellExecute = False, .RedirectStandardOutput = True}}
-        AddHandler P.OutputDataReceived, Sub(s, e) If e.Data IsNot Nothing AndAlso e.Data.Contains("alarmas en") Then Listo.Set()
+        AddHandler P.OutputDataReceived, Sub(s, e)
+                                             Salida.Enqueue(e.Data)
+                                             If e.Data IsNot Nothing AndAlso e.Data.Contains("alarmas en") Then Listo.Set()
+                                         End Sub
         P.Start() : P.BeginOutputReadLine()
         Listo.WaitOne(20000)
     End Sub
+
+    ''' <summary>What the stand-in printed: it logs each event it adds or changes.</summary>
+    Public ReadOnly Property Log As String
+        Get
+            Return String.Join(vbLf, Salida)
+        End Get
+    End Property
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If Not P.HasExited Then P.Kill()

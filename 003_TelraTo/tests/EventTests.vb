@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Net.NetworkInformation
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports TelraTo
@@ -39,32 +38,21 @@ Public Class EventTests
         Implements IDisposable
         Public Main As New FormMain
         Public ReadOnly Msgs As New List(Of String), Pasos As New Queue(Of Func(Of Boolean))
-        Private ReadOnly Salida As New Concurrent.ConcurrentQueue(Of String), Srv As Process, Limite As Date = Now.AddSeconds(60)
+        Private ReadOnly Srv As New StandIn, Limite As Date = Now.AddSeconds(60)
         Private WithEvents Reloj As New Timer With {.Interval = 50}
 
         Sub New(Usuario As String, Clave As String)
-            Dim Puerto As Integer = 20000 + Environment.TickCount Mod 12000   ' below the ephemeral range
-            Do While IPGlobalProperties.GetIPGlobalProperties().GetActiveTcpListeners().Any(Function(X) X.Port = Puerto)
-                Puerto += 1
-            Loop
-            Dim Exe As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs/server/bin/Debug/net48/MonitorStandIn.exe")
-            Srv = New Process With {.StartInfo = New ProcessStartInfo("mono", """" & Exe & """ " & Puerto) With {.UseShellExecute = False, .RedirectStandardOutput = True}}
-            AddHandler Srv.OutputDataReceived, Sub(s, e) Salida.Enqueue(e.Data)
-            Srv.Start()
-            Srv.BeginOutputReadLine()
-            Esperar(Function() Log.Contains("puerto"))
             ServidorService.Servidores.Clear()
-            ServidorService.Servidores.Add(New Servidor With {.Nombre = "Planta", .HostName = "localhost", .HostPort = Puerto,
+            ServidorService.Servidores.Add(New Servidor With {.Nombre = "Planta", .HostName = "localhost", .HostPort = Srv.Port,
                 .Usuario = Usuario, .Password = Clave, .MaquinaInicialEnable = True, .MaquinaInicialNombre = "Molino de bolas 1"})
             Main.Show()
             Reloj.Start()
             Esperar(Function() Campo(Main, "PanelMaquina").Maquina IsNot Nothing AndAlso Campo(Main, "PanelMaquina").Servidor.ValidServerTime)
         End Sub
 
-        ''' <summary>What the stand-in printed: it logs each event it adds or changes.</summary>
         ReadOnly Property Log As String
             Get
-                Return String.Join(vbLf, Salida)
+                Return Srv.Log
             End Get
         End Property
 
@@ -93,8 +81,7 @@ Public Class EventTests
         Public Sub Dispose() Implements IDisposable.Dispose
             Reloj.Stop()
             Main.Close()
-            Srv.Kill()
-            Srv.WaitForExit()
+            Srv.Dispose()
         End Sub
     End Class
 
