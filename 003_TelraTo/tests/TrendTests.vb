@@ -92,7 +92,7 @@ Public Class TrendTests
         Return P
     End Function
 
-    ''' <summary>Job 30: the chosen variable gains a sample each second; auto scale fits them; copy.</summary>
+    ''' <summary>Job 30: the chosen variable gains a sample each second; auto scale fits them; copy; a phase variable turns at 360.</summary>
     <Fact>
     Public Sub RealTimeTrendGrowsEachSecond()
         Dim S As MTQServidor = Conectar()
@@ -111,6 +111,7 @@ Public Class TrendTests
         Assert.Equal(2000.0F, D.GetEscalaMax("RPM"))
         D.CopiarMetafile()
         Assert.True(IsClipboardFormatAvailable(14))
+        Assert.Equal(360.0F, Trend(S, "Motor LA\Fase").UnidadModulo)     ' planta.xml's phase variable
     End Sub
 
     <Runtime.InteropServices.DllImport("libwin32stub.so")>
@@ -142,7 +143,7 @@ Public Class TrendTests
                             End Sub
         Tm.Start()
         Panel(S).ShowTrends = True
-        Assert.Equal({11, 10}, {Items, Marcadas})
+        Assert.Equal({12, 10}, {Items, Marcadas})
         Assert.Equal(10, TS.GetCantDeVariables())
         Dim Elegidas As New List(Of String)
         For Each T As DTendenciasRT.Tendencia In Trends(S)
@@ -176,6 +177,7 @@ Public Class TrendTests
         Llamar(Hist, "HistorialEventosButtonClick")        ' TBB_HistorialEventos
         Esperar(Function() HT.Eventos.Count > 0)
         Assert.Equal(3, HT.Eventos.Count)                  ' planta.xml: 50, 3 and 1.5 hours back
+        Assert.Equal(255, CType(HT.EventosImageList.Images(0), Drawing.Bitmap).GetPixel(8, 8).A)     ' drawn opaque
     End Sub
 
     Private Shared Function MsgTexto(ByVal Accion As Action) As String

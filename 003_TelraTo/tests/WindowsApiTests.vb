@@ -108,18 +108,26 @@ Public Class WindowsApiTests
         Assert.True(IsClipboardFormatAvailable(14))
     End Sub
 
-    ''' <summary>The sound thread beeps every 2 s while an alarm sounds and ends at AlarmaSonoraEnd.</summary>
+    ''' <summary>
+    ''' The sound thread sounds every 2 s while an alarm sounds (the sound and the beep), not while
+    ''' silenced, again when the silence ends, and ends at AlarmaSonoraEnd.
+    ''' </summary>
     <Fact>
     Public Sub SoundThreadBeepsAndStops()
         Dim F As New FormMain
         Dim Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
+        GetType(FormMain).GetField("m_AlarmaSoundEnable", Flags).SetValue(F, True)
         GetType(FormMain).GetField("m_AlarmaBeepEnable", Flags).SetValue(F, True)
         GetType(FormMain).GetField("m_AlarmaSonar", Flags).SetValue(F, True)
         GetType(FormMain).GetMethod("AlarmaSonoraInit", Flags).Invoke(F, Nothing)
-        Threading.Thread.Sleep(1800)
+        Threading.Thread.Sleep(1800)                                                  ' tick at 1 s
+        GetType(FormMain).GetField("m_AlarmaSilenciada", Flags).SetValue(F, True)
+        Threading.Thread.Sleep(2000)                                                  ' tick at 3 s
+        GetType(FormMain).GetField("m_AlarmaSilenciada", Flags).SetValue(F, False)
+        Threading.Thread.Sleep(2000)                                                  ' tick at 5 s
         GetType(FormMain).GetMethod("AlarmaSonoraEnd", Flags).Invoke(F, Nothing)
         Threading.Thread.Sleep(2500)
-        Assert.Equal(New String() {"Beep: 780 Hz, 250 ms"}, File.ReadAllLines(Log))
+        Assert.Equal(New String() {"MessageBeep: 0", "Beep: 780 Hz, 250 ms", "MessageBeep: 0", "Beep: 780 Hz, 250 ms"}, File.ReadAllLines(Log))
         F.Dispose()
     End Sub
 

@@ -11,7 +11,8 @@
  *   elevation here: the "runas" verb runs it as the same user.
  * - user32: there is no Win32 window manager under Mono. FindWindowA finds no window,
  *   SetWindowPos, ShowWindow and EnableMenuItem do nothing and report success, MessageBoxA
- *   writes its caption and text to the log and answers with the box's first button.
+ *   writes its caption and text to the log and answers with the box's first button, and
+ *   MessageBeep (the sound of stubs/native/Beep.vb) writes the sound to the log.
  *   The clipboard keeps the last handle given to it, in this process only.
  * - gdi32: CopyEnhMetaFileA hands out a handle that stands for the copy of a metafile (nothing
  *   is drawn or pasted from it); DeleteEnhMetaFile releases it.
@@ -613,6 +614,13 @@ int MessageBoxA(int hwnd, const char *text, const char *caption, unsigned int ty
 	(void)hwnd;
 	stub_log("MessageBox [%s]: %s", caption ? caption : "", text ? text : "");
 	return first_button[(type & 0xF) < 7 ? (type & 0xF) : 0];
+}
+
+/* The system sound: a device, so the sound goes to the log. */
+int MessageBeep(unsigned int type)
+{
+	stub_log("MessageBeep: %u", type);
+	return 1;
 }
 
 int SetWindowPos(void *hwnd, intptr_t after, int x, int y, int cx, int cy, unsigned int flags)

@@ -67,7 +67,7 @@ namespace MonitorStandIn
 				case Clase.Digital: return v >= 0.5 ? 1 : 0;
 				case Clase.Analogica: return (float)v;
 				default:
-					if (Proc == 2 || (Lim != null && Lim.Fase)) return (float)((v % 360 + 360) % 360);
+					if (Proc == 1 || (Lim != null && Lim.Fase)) return (float)((v % 360 + 360) % 360);
 					return (float)Math.Max(0, v);   // speeds and amplitudes are not negative
 			}
 		}
