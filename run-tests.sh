@@ -4,6 +4,7 @@
 set -o pipefail
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
+export LC_ALL=C.UTF-8     # the tests read the neutral (Spanish) texts unless a test sets Idioma
 log=$(mktemp)
 xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test TelraTo.sln 2>&1 | tee "$log"
 rc=${PIPESTATUS[0]}

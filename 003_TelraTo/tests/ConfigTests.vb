@@ -334,15 +334,20 @@ Public Class ConfigTests
         Assert.Equal({True, True, FormBorderStyle.None, True, False, "ips", Color.Orange.ToArgb(), True}, Vistas.ToArray())
     End Sub
 
-    ''' <summary>Job 5: the registry value Idioma (HKLM) sets the UI language; another value keeps it.</summary>
+    ''' <summary>
+    ''' Job 5: the registry value Idioma (HKLM) sets the UI language, and the program's texts come
+    ''' from its en and pt resources (Spanish is the neutral one); another value keeps the language.
+    ''' </summary>
     <Fact>
     Public Sub LanguageComesFromIdioma()
         Dim Antes = Threading.Thread.CurrentThread.CurrentUICulture
         Try
-            For Each Caso In {"Eng en", "Prt pt", "Esp es", "Fra es"}
-                Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\MAINTraq RealTime\Idioma", "Idioma", Caso.Split(" "c)(0))
+            For Each Caso In {"Eng en New server", "Prt pt Novo servidor", "Esp es Nuevo servidor", "Fra es Nuevo servidor"}
+                Dim C As String() = Caso.Split(New Char() {" "c}, 3)
+                Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\MAINTraq RealTime\Idioma", "Idioma", C(0))
                 GetType(FormMain).GetMethod("AplicarIdioma", BF).Invoke(Nothing, Nothing)
-                Assert.Equal(Caso.Split(" "c)(1), Threading.Thread.CurrentThread.CurrentUICulture.Name)
+                Assert.Equal(C(1), Threading.Thread.CurrentThread.CurrentUICulture.Name)
+                Assert.Equal(C(2), MsgService.GetMsg("NuevoServidor"))
             Next
         Finally
             Registry.LocalMachine.DeleteSubKeyTree("SOFTWARE\MAINTraq RealTime", False)
