@@ -1278,16 +1278,16 @@ End Class
 
 #Region "Clases de Puntos"
 
-''' <summary>
-''' Measuring point. Its system name comes from Numero and Direccion. It owns its dynamic
-''' variables, analyses, parameters and PFrecCt entries, and it refers to an MEntradaRpm.
-''' </summary>
 ''' <summary>How a point's dynamic variable is processed (MVariableDinamica.Procesamiento).</summary>
 Public Enum EProcesamiento As Short
   Normal = 0
   VariableFase = 1
 End Enum
 
+''' <summary>
+''' Measuring point. Its system name comes from Numero and Direccion. It owns its dynamic
+''' variables, analyses, parameters and PFrecCt entries, and it refers to an MEntradaRpm.
+''' </summary>
 <Serializable()> Public Class MEntradaPunto
   Inherits MEntrada
 

@@ -135,8 +135,7 @@ namespace Dalnolix.MTQOnLine
 
 		public enum SetResult : byte
 		{
-			OK = 0, UsuarioInvalido = 1, SinPermiso = 2, VariableInexistente = 3,
-			ConfiguracionInvalida = 4, MaquinaInexistente = 5, ErrorDeBaseDeDatos = 6
+			OK = 0, UsuarioInvalido = 1, SinPermiso = 2, ConfiguracionInvalida = 4, ErrorDeBaseDeDatos = 6
 		}
 
 		public enum ImgFuente : byte
@@ -195,7 +194,7 @@ namespace Dalnolix.MTQOnLine
 		private const ushort Libre = 0, Conectando = 1, Conectado = 2;
 
 		/// <summary>How long connecting and the login reply may take, in ms.</summary>
-		public int LoginTimeout { get; set; } = 10000;
+		internal int LoginTimeout { get; set; } = 10000;
 
 		private readonly object m_Lock = new object();
 		private unsafe MTQUMService* m_Svc;      // the session's unmanaged block, null between sessions

@@ -114,12 +114,12 @@ namespace DalnolixMTQOnLine.Tests
 
 			short cerrado;
 			using (var p = new Peer()) cerrado = p.Port;
-			m_S.LoggIn("ana", "clave", "127.0.0.1", cerrado);
+			m_S.LoggIn("ana", "clave", "localhost", cerrado);
 			Assert.Equal(MTQService.LIResultado.NoPuedeConectar, m_Log.Next("OnLoggIn")[1]);
 			m_Log.Next("OnLoggOut");
 
 			m_S.LoginTimeout = 300;
-			m_S.LoggIn("ana", "clave", "127.0.0.1", m_P.Port);
+			m_S.LoggIn("ana", "clave", "localhost", m_P.Port);
 			m_P.Accept();
 			m_P.Read(LOGIN);
 			Assert.Equal(MTQService.LIResultado.TimeOut, m_Log.Next("OnLoggIn")[1]);

@@ -24,7 +24,7 @@ Public Class FormEntDinamica
         Me.FormBorderStyle = FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.MinimizeBox = False
-        Me.StartPosition = FormStartPosition.CenterParent
+        Me.StartPosition = FormStartPosition.CenterScreen
         Me.ClientSize = New Size(300, 268)
         TB_Nombre.ReadOnly = True
         TB_Nombre.SetBounds(12, 12, 276, 20)
@@ -39,8 +39,7 @@ Public Class FormEntDinamica
                 CType(Titulo, Label).TextAlign = ContentAlignment.MiddleLeft
             Else
                 Titulo = ChB_Alr(i - 2)
-                Dim NB As NumericBox = Cajas(i)
-                AddHandler ChB_Alr(i - 2).CheckedChanged, Sub(s, e) NB.Enabled = CType(s, CheckBox).Checked
+                AddHandler ChB_Alr(i - 2).CheckedChanged, AddressOf ChB_Alr_CheckedChanged
             End If
             Titulo.Text = MsgService.GetMsg(Textos(i))
             Titulo.SetBounds(12, Fila, 100, 20)
@@ -63,6 +62,11 @@ Public Class FormEntDinamica
         Me.Controls.AddRange(New Control() {B_Aceptar, B_Cancelar})
         Me.AcceptButton = B_Aceptar
         Me.CancelButton = B_Cancelar
+    End Sub
+
+    ' A limit's box is enabled while its check box is ticked.
+    Private Sub ChB_Alr_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        NB_Alr(Array.IndexOf(ChB_Alr, sender)).Enabled = CType(sender, CheckBox).Checked
     End Sub
 
     ''' <summary>

@@ -61,8 +61,8 @@ Partial Public Class FormMain
     ''' it.
     ''' </summary>
     Private Const MF_GRAYED As Int32 = 1
-    Private Const CS_NOCLOSE As Int32 = &H200
     Private Const MF_DISABLED As Int32 = 2
+    Private Const CS_NOCLOSE As Int32 = &H200
 
     Private Const SC_MOVE As Int32 = &HF010
     Private Const SC_SIZE As Int32 = &HF000

@@ -942,7 +942,7 @@ Public Class ScreenViewer
     ''' <summary>
     ''' Width is the larger of the title and the widest value plus widest unit. Any spare width from
     ''' a long title goes to the value column. For example, title 120, CW1 50 and CW2 30 give m_W1
-    ''' 90 and width 128. Height is one text row per title and cell, plus 4.
+    ''' 90 and width 128. Height is one text row per title and cell, plus 6.
     ''' </summary>
     Public Overridable Function GetItemSize(ByVal g As System.Drawing.Graphics, ByVal Fnt As Font) As Size
 

@@ -4,6 +4,8 @@ Imports Dalnolix.MTQOnLine
 Imports Dalnolix.MTQOnLine.Entity
 Imports TelraTo
 
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>The stand-in server (stubs/server), started once on a free port for the alarm tests.</summary>
 Public Class StandIn
     Implements IDisposable
@@ -47,7 +49,7 @@ Public Class StandIn
     End Sub
 End Class
 
-''' <summary>Jobs 21-24: the live alarm panel, acknowledging from it, the history window and its filter,
+''' <summary>The live alarm panel, acknowledging from it, the history window and its filter,
 ''' with FormMain joined to an MTQServidor the way Conectar joins them.</summary>
 Public Class AlarmTests
     Implements IClassFixture(Of StandIn)

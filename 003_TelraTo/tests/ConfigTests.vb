@@ -9,7 +9,7 @@ Imports Microsoft.Win32
 Imports TelraTo
 
 ''' <summary>
-''' Issue 10: servers, /Config, /Default, language, zoom, close lock and full screen, driven as a
+''' Servers, /Config, /Default, language, zoom, close lock and full screen, driven as a
 ''' user drives them; Guion answers the windows that show. TelraTo.ini, the preferences key and
 ''' the shared settings the tests touch are put back after each test.
 ''' </summary>
@@ -135,7 +135,7 @@ Public Class ConfigTests
     End Sub
 
     ''' <summary>
-    ''' Job 7 (and job 1's first run): with no server, the list opens first; the new server's dialog
+    ''' The first run: with no server, the list opens first; the new server's dialog
     ''' refuses each bad input (Yes keeps it open); the server is saved and connected.
     ''' </summary>
     <Fact>
@@ -175,7 +175,7 @@ Public Class ConfigTests
     End Sub
 
     ''' <summary>
-    ''' Job 7: properties (a repeated name refused, No closes unchanged; then edited), and delete
+    ''' Server properties (a repeated name refused, No closes unchanged; then edited), and delete
     ''' refused then confirmed, in the server list.
     ''' </summary>
     <Fact>
@@ -205,7 +205,7 @@ Public Class ConfigTests
         Assert.Equal({"Norte", "Sala 2"}, {D.GetServidor(0).Nombre, D.GetServidor(0).Detalle})
     End Sub
 
-    ''' <summary>Job 8: the host is picked from NetworkService's list; OK needs a row.</summary>
+    ''' <summary>The host is picked from NetworkService's list; OK needs a row.</summary>
     <Fact>
     Public Sub HostIsPickedFromTheNetwork()
         Dim Host As String = Nothing
@@ -224,7 +224,7 @@ Public Class ConfigTests
     End Sub
 
     ''' <summary>
-    ''' Jobs 3, 33, 34, 35: /Config; each unit list needs a choice; the colour and style chosen show
+    ''' /Config's options, units, colours and styles: each unit list needs a choice; the colour and style chosen show
     ''' again; Cancel asks (Cancel stays, Yes saves to TelraTo.ini and the registry).
     ''' </summary>
     <Fact>
@@ -267,7 +267,7 @@ Public Class ConfigTests
         End Using
     End Sub
 
-    ''' <summary>Job 33: FormConfig's checks; No to the unsaved-changes question closes without saving.</summary>
+    ''' <summary>FormConfig's checks; No to the unsaved-changes question closes without saving.</summary>
     <Fact>
     Public Sub ConfigChecksRefuseAndNoDiscards()
         Guion(P("FormConfig", Sub(F)
@@ -285,7 +285,7 @@ Public Class ConfigTests
     End Sub
 
     ''' <summary>
-    ''' Jobs 2, 6, 14 and the settings at the next start: /Default ignores them and saves no zoom; a
+    ''' The settings at the next start: /Default ignores them and saves no zoom; a
     ''' normal start applies them (rows, full screen, close lock, server lock, units, colour, zoom);
     ''' +/- and the wheel zoom, and closing saves it; with the zoom lock nothing zooms or is saved.
     ''' </summary>
@@ -335,7 +335,7 @@ Public Class ConfigTests
     End Sub
 
     ''' <summary>
-    ''' Job 5: the registry value Idioma (HKLM) sets the UI language, and the program's texts come
+    ''' The registry value Idioma (HKLM) sets the UI language, and the program's texts come
     ''' from its en and pt resources (Spanish is the neutral one); another value keeps the language.
     ''' </summary>
     <Fact>

@@ -3,7 +3,8 @@ Imports System.Reflection
 Imports System.Windows.Forms
 Imports TelraTo
 
-''' <summary>Events (jobs 26-29): TelraTo's main window against the stand-in server, its dialogs answered as a user does.</summary>
+''' <summary>Events (comments, diagnoses, maintenance, the history and its filter): TelraTo's main window
+''' against the stand-in server, its dialogs answered as a user does.</summary>
 Public Class EventTests
 
     Const NP As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public

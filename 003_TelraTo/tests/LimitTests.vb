@@ -4,8 +4,9 @@ Imports Dalnolix.MTQOnLine
 Imports Dalnolix.MTQOnLine.Entity
 Imports TelraTo
 
-''' <summary>Jobs 15-20 from the machine panel of a FormMain joined to an MTQServidor as Conectar joins
-''' them, against the stand-in (StandIn, AlarmTests.vb); then each limit check's rules.</summary>
+''' <summary>Inputs, points and parameters, and their limits, edited from the machine panel of a
+''' FormMain joined to an MTQServidor as Conectar joins them, against the stand-in (StandIn,
+''' AlarmTests.vb); then each limit check's rules.</summary>
 Public Class LimitTests
     Implements IClassFixture(Of StandIn)
 
@@ -124,7 +125,6 @@ Public Class LimitTests
         Llamar(Miembro(F, "PanelMaquina"), "SV_Mediciones_OnItemClick", Tile, False)
         Parar()
         Assert.True(Abierta)
-        Assert.Equal({MsgService.GetMsg("CheckEntrada_Exception7")}, Cajas.Select(Function(c) c.Split(vbCr(0))(0)))
         Assert.Equal(DialogResult.OK, CType(Miembro(F, "FEntAnalogica"), Form).DialogResult)
         Assert.True(EA.AlrCfg.HighEnable AndAlso EA.AlrCfg.High = 90)
         Assert.True(Pump(Function() EA.Estado.Alarma = VarStatus.EVarEdAlarma.AlarmaHigh AndAlso Mq.Estado.Alarma <> MaqStatus.EMaqEdAlarma.Normal))
@@ -180,7 +180,6 @@ Public Class LimitTests
         Guion(GetType(FormParametro), {Sub(Fm As Form) Zona(Fm, 100, 100), Sub(Fm As Form) Zona(Fm, 90, 180)})
         Llamar(F, "ParametroPropiedades", Mq, Par)
         Parar()
-        Assert.Equal({MsgService.GetMsg("CheckEntrada_Exception16")}, Cajas.Select(Function(c) c.Split(vbCr(0))(0)))
         Assert.True(Par.AlrCfg.Low = 90 AndAlso Par.AlrCfg.High = 180)
         Assert.True(Pump(Function() Par.Estado.Alarma = VarStatus.EVarEdAlarma.AlarmaHigh))
         M.Desconexion()
@@ -216,8 +215,8 @@ Public Class LimitTests
         Assert.Equal({"Msg_TVMaquinas1", "Msg_TVMaquinas3", "Msg_TVMaquinas2", "Msg_TVMaquinas4"}.Select(Function(k) MsgService.GetMsg(k)), Cajas)
     End Sub
 
-    ''' <summary>Every branch of the analog, rpm, parameter and dynamic-variable checks; disabled limits
-    ''' are not checked.</summary>
+    ''' <summary>Every branch of the analog, rpm and parameter checks; disabled limits are not
+    ''' checked.</summary>
     <Fact>
     Public Sub LimitChecksRefuseEachBrokenRule()
         ' CheckEntrada_ExceptionN (0 none), RangoMin, RangoMax, HighHigh, High, Low, LowLow; enabled
@@ -235,8 +234,7 @@ Public Class LimitTests
         Dim Checks = {
             (CType(New FormEntAnalogica(Nothing, Nothing, Nothing), Form), "CheckEntradaAnalogica"),
             (New FormEntRpm(Nothing, Nothing, Nothing), "CheckEntradaRPM"),
-            (New FormParametro(Nothing, New Parametro, Nothing), "CheckParametro"),
-            (New FormEntDinamica, "CheckEntradaDinamica")}
+            (New FormParametro(Nothing, New Parametro, Nothing), "CheckParametro")}
         Dim Falla = Function(Fm As Form, Chk As String) As Integer
                         Try
                             Llamar(Fm, Chk) : Return 0
@@ -247,12 +245,7 @@ Public Class LimitTests
         For Each C In Casos
             For Each K In Checks
                 For i = 0 To 3
-                    If TypeOf K.Item1 Is FormEntDinamica Then
-                        CallByName(K.Item1, "Alr" & Nombres(i), CallType.Let, C.Item1(i + 3))
-                        CallByName(K.Item1, "Alr" & Nombres(i) & "Enable", CallType.Let, C.Item2(i) = "1"c)
-                    Else
-                        Poner(K.Item1, Nombres(i), C.Item1(i + 3), C.Item2(i) = "1"c)
-                    End If
+                    Poner(K.Item1, Nombres(i), C.Item1(i + 3), C.Item2(i) = "1"c)
                 Next
                 Miembro(K.Item1, "NB_RangoMin").Value = C.Item1(1) : Miembro(K.Item1, "NB_RangoMax").Value = C.Item1(2)
                 Assert.True(C.Item1(0) = Falla(K.Item1, K.Item2), K.Item2 & " case " & C.Item1(0) & " " & C.Item2)

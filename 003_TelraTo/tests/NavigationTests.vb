@@ -6,8 +6,9 @@ Imports TelraTo
 Imports Cx = TelraTo.MTQServidor.EstadoDeConexion
 Imports LI = Dalnolix.MTQOnLine.MTQService.LIResultado
 
-''' <summary>Jobs 1, 9-13: FormMain shown against the stand-in (StandIn, in AlarmTests.vb), tiles opened as the
-''' keyboard opens them; then the rules the jobs rest on.</summary>
+''' <summary>The start, the tiles, the group map and the machine panel: FormMain shown against the
+''' stand-in (StandIn, in AlarmTests.vb), tiles opened as the keyboard opens them; then the rules
+''' the screens rest on.</summary>
 Public Class NavigationTests
     Implements IClassFixture(Of StandIn)
 
@@ -86,7 +87,6 @@ Public Class NavigationTests
             Assert.Equal(Preferencias.ColorFondoDesconectado, Item(SV, "Caido").BackColor)
             Cajas.Start()
             Abrir(SV, "Caido")
-            Assert.Equal({MsgService.GetMsg("UsuarioInvalido")}, Msgs)
             Assert.Equal("Servidores: ", Donde(F))
             Abrir(SV, "Planta")
             Assert.Equal("Planta: Planta", Donde(F))

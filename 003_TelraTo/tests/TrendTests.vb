@@ -5,7 +5,7 @@ Imports Dalnolix.MTQOnLine.Entity
 Imports TelraTo
 
 ''' <summary>
-''' Trends (jobs 30-32) against the stand-in server (StandIn, in AlarmTests.vb), connected
+''' Real-time and history trends against the stand-in server (StandIn, in AlarmTests.vb), connected
 ''' as FormMain does it (MotorDeConexion every 200 ms, ActualizarInit once the plant is loaded);
 ''' then the rules the charts rest on.
 ''' </summary>
@@ -29,7 +29,7 @@ Public Class TrendTests
 
     Private Function Conectar() As MTQServidor
         Dim Sv As New Servidor
-        Sv.Nombre = "TrendTest" : Sv.HostName = "127.0.0.1" : Sv.HostPort = Port : Sv.Usuario = "admin" : Sv.Password = "admin"
+        Sv.Nombre = "TrendTest" : Sv.HostName = "localhost" : Sv.HostPort = Port : Sv.Usuario = "admin" : Sv.Password = "admin"
         Dim S As New MTQServidor(Sv)
         AddHandler S.OnLoadFinish, Sub(X As MTQServidor)
                                        SyncLock Cargados
@@ -92,7 +92,7 @@ Public Class TrendTests
         Return P
     End Function
 
-    ''' <summary>Job 30: the chosen variable gains a sample each second; auto scale fits them; copy; a phase variable turns at 360.</summary>
+    ''' <summary>The chosen variable gains a sample each second; auto scale fits them; copy; a phase variable turns at 360.</summary>
     <Fact>
     Public Sub RealTimeTrendGrowsEachSecond()
         Dim S As MTQServidor = Conectar()
@@ -119,7 +119,7 @@ Public Class TrendTests
     End Function
 
     ''' <summary>
-    ''' Job 31: entering trends with nothing chosen opens the selection; ticking every variable keeps
+    ''' Entering trends with nothing chosen opens the selection; ticking every variable keeps
     ''' ten; they are saved to [TREND-server-machine] and visible again after the next connect.
     ''' </summary>
     <Fact>
@@ -159,7 +159,7 @@ Public Class TrendTests
         Assert.Equal(Elegidas, Vueltas)
     End Sub
 
-    ''' <summary>Job 32: last month's history of a chosen variable, computed by the stand-in, and its events.</summary>
+    ''' <summary>Last month's history of a chosen variable, computed by the stand-in, and its events.</summary>
     <Fact>
     Public Sub HistoryOfLastMonthShowsCurvesAndEvents()
         Dim S As MTQServidor = Conectar()

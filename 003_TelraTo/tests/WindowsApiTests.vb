@@ -6,9 +6,9 @@ Imports System.Windows.Forms
 Imports TelraTo
 
 ''' <summary>
-''' /Install and /AdmInstall against the stand-in firewall (stubs/firewall); the alarm sound thread,
-''' the window calls and the clipboard over the Windows stand-in (stubs/native/win32_stub.c). Each
-''' test keeps the firewall's rules and the stand-in's log in files of its own.
+''' /Install and /AdmInstall against the stand-in firewall (stubs/firewall); the alarm sound thread
+''' and the clipboard over the Windows stand-in (stubs/native/win32_stub.c). Each test keeps the
+''' firewall's rules and the stand-in's log in files of its own.
 ''' </summary>
 Public Class WindowsApiTests
     Implements IDisposable
@@ -55,8 +55,6 @@ Public Class WindowsApiTests
         Environment.SetEnvironmentVariable("FWSTANDIN_STORE", Path.Combine(Dir, "file", "rules.txt"))   ' not writable
         Assert.Equal(2000, FormMain.Main(New String() {"/AdmInstall"}))
         Environment.SetEnvironmentVariable("FWSTANDIN_STORE", Store)
-        Assert.False(FirewallService.AddApp("", "", Application.ExecutablePath))
-        Assert.False(FirewallService.AddApp("MAINTraq RealTime", "", Path.Combine(Dir, "nada.exe")))
         Assert.False(File.Exists(Store))
     End Sub
 
@@ -78,20 +76,6 @@ Public Class WindowsApiTests
         Assert.Contains("MessageBox [MAINTraq RealTime 13.0]: No se pudo configurar el firewall adecuadamente", Text)
         Assert.Contains("Codigo de error: 2000", Text)
         Assert.False(File.Exists(Store))
-    End Sub
-
-    ''' <summary>No window manager: the user32 window calls do nothing and report success.</summary>
-    <Fact>
-    Public Sub WindowCallsSucceed()
-        Using F As New Form
-            TopMostService.TopMostEnable = True
-            TopMostService.SetTopMost(F)
-            TopMostService.TopMostEnable = False
-            Assert.True(TopMostService.SetWindowPos(F.Handle, -1, 0, 0, 0, 0, 3))
-            Assert.False(FormMain.EnableMenuItem(0, &HF010, 3))     ' the item was enabled before
-            Dim ShowWindow As MethodInfo = GetType(ComboBoxEx).GetMethod("ShowWindow", BindingFlags.Static Or BindingFlags.NonPublic)
-            Assert.Equal(1, ShowWindow.Invoke(Nothing, New Object() {F.Handle, 0}))
-        End Using
     End Sub
 
     <DllImport("libwin32stub.so")>

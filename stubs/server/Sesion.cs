@@ -99,7 +99,7 @@ namespace MonitorStandIn
 			return LeerTodo(data);
 		}
 
-		/// <summary>One write per message: the client reads the header with a single recv.</summary>
+		/// <summary>One write per message, its header and body together.</summary>
 		void Responder(uint code, short nc, int idx, Escritor payload)
 		{
 			byte[] body = payload.ToArray();
