@@ -224,8 +224,8 @@ Public Class ConfigTests
     End Sub
 
     ''' <summary>
-    ''' /Config's options, units, colours and styles: each unit list needs a choice; the colour and style chosen show
-    ''' again; Cancel asks (Cancel stays, Yes saves to TelraTo.ini and the registry).
+    ''' /Config's options, units, colours and styles: each unit list needs a choice; the colour and
+    ''' style chosen show again; Cancel asks (Cancel stays, Yes saves to TelraTo.ini and the registry).
     ''' </summary>
     <Fact>
     Public Sub ConfigSavesPreferencesUnitsAndColours()

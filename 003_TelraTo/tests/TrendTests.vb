@@ -92,7 +92,10 @@ Public Class TrendTests
         Return P
     End Function
 
-    ''' <summary>The chosen variable gains a sample each second; auto scale fits them; copy; a phase variable turns at 360.</summary>
+    ''' <summary>
+    ''' The chosen variable gains a sample each second; auto scale fits them; copy; a phase variable
+    ''' turns at 360.
+    ''' </summary>
     <Fact>
     Public Sub RealTimeTrendGrowsEachSecond()
         Dim S As MTQServidor = Conectar()
