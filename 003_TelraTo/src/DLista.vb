@@ -252,7 +252,9 @@ Partial Public Class DLista
         End Sub
 
         Public Overrides Sub DrawCelda(ByVal g As Graphics, ByVal F As Font, ByVal FC As System.Drawing.Color, ByVal R As RectangleF)
-            g.DrawString(m_Texto, F, New SolidBrush(FC), R, m_sf)
+            Using Br As New SolidBrush(FC)
+                g.DrawString(m_Texto, F, Br, R, m_sf)
+            End Using
         End Sub
         Public Overrides Function CeldaWidth(ByVal g As Graphics, ByVal F As Font) As Integer
             ' The trailing space leaves a little padding in the measured width.
@@ -444,7 +446,7 @@ Partial Public Class DLista
         DibujarColumnas(g, R)
 
         ' Recorto el gráfico para que no se dibuje sobre el encabezado
-        g.Clip = New Region(New RectangleF(R.X + 2, R.Y + CH_HEIGHT + 2, Me.Width - 4, R.Height - CH_HEIGHT - 4))
+        g.Clip = New Region(New RectangleF(R.X + 2, R.Y + CH_HEIGHT + 2, R.Width - 4, R.Height - CH_HEIGHT - 4))
 
         ' Llamo a los metodos correspondientes para 
         '   dibujar la grilla y los items de la lista
@@ -457,7 +459,7 @@ Partial Public Class DLista
         Dim Br As System.Drawing.SolidBrush
 
         ' Dibujo el fondo
-        g.Clear(Color.White)
+        g.FillRectangle(Brushes.White, R)
 
         ' Dibujo un recuadro para el Control
         Dim P As New Pen(Color.FromArgb(127, 157, 185))
@@ -478,7 +480,8 @@ Partial Public Class DLista
         Dim P As New Pen(Color.LightGray, 0.2F)
         For i As Integer = SB_Scroll.Value To SB_Scroll.Value + SB_Scroll.LargeChange
             If i >= 0 AndAlso i < m_Items.Count Then
-                g.DrawLine(P, R.Left, i * Ih, CInt(R.Right), CInt(i * Ih))
+                Dim Yl As Integer = R.Y + CH_HEIGHT + 4 + (i - SB_Scroll.Value) * Ih
+                g.DrawLine(P, R.Left, Yl, CInt(R.Right), Yl)
             End If
         Next
     End Sub
@@ -571,6 +574,7 @@ Partial Public Class DLista
         If Object.ReferenceEquals(Li, m_ItemSelected) Then
             Dim SelBr As New SolidBrush(GetColorClaro(Li.BackColor))
             g.FillRectangle(SelBr, R)
+            SelBr.Dispose()
 
             ' The border starts one pixel above the row, over the grid line.
             Dim Rc As New Rectangle(R.X, CInt(R.Y - 1), CInt(R.Width - 1), CInt(R.Height) + 1)
@@ -578,10 +582,11 @@ Partial Public Class DLista
         Else
             Dim Br As New SolidBrush(Li.BackColor)
             g.FillRectangle(Br, R)
+            Br.Dispose()
         End If
 
         If li_imgW > 0 AndAlso Li.ImageIndex >= 0 AndAlso Li.ImageIndex < Me.m_ImageList.Images.Count Then
-            g.DrawImage(Me.m_ImageList.Images(Li.ImageIndex), CInt(3), Y + 1)
+            g.DrawImage(Me.m_ImageList.Images(Li.ImageIndex), X - 1, Y + 1)
         End If
 
         ' Dibuja todas las celdas que entran en la fila
@@ -631,9 +636,9 @@ Partial Public Class DLista
         ' Establece la propiedad Visible, Maximum y LargeChange
         '   del control scrollbar
 
-        SB_Scroll.LargeChange = CInt(Math.Floor((R.Height - CH_HEIGHT - 2) / Ih))
+        SB_Scroll.LargeChange = CInt(Math.Floor((R.Height - CH_HEIGHT - 7) / Ih))
         ' LargeChange is the number of whole rows below the header. For a height of 232 and Ih 26
-        ' it is Floor((232 - 22 - 2) / 26) = 8 rows.
+        ' it is Floor((232 - 22 - 7) / 26) = 7 rows.
         SB_Scroll.Maximum = Math.Max(0, m_Items.Count - 1)
 
         If SB_Scroll.Value + SB_Scroll.LargeChange - 1 > SB_Scroll.Maximum Then
@@ -816,9 +821,8 @@ Partial Public Class DLista
             Me.ItemSelected = Nothing
         End If
 
-        ' This raises OnItemSelectedChange even when the setter has just raised it, or when
-        ' nothing changed, so one key press can reach handlers twice.
-        RaiseEvent OnItemSelectedChange()
+        ' OnItemSelectedChange is raised by the ItemSelected setter only when the selection
+        ' changes.
 
         Me.EndUpdate()
         Refresh()
@@ -1058,6 +1062,7 @@ Partial Public Class DLista
                             CloseClipboard()
                         End If
                     End If
+                    If Not bResult Then DeleteEnhMetaFile(hEMF2)
                 End If
                 DeleteEnhMetaFile(hEMF)
             End If
