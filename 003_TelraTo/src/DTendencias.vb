@@ -78,8 +78,8 @@ Public Class DTendencias
     Private m_TablaCursores As New Tabla(2, 2)
     Private m_TablaVisible As Boolean = True
     ''' <summary>
-    ''' Sized once from the initial 20: a header row plus one row per series, with six columns.
-    ''' Setting CantidadMaximaTendencias later does not resize it.
+    ''' Sized from the initial 20: a header row plus one row per series, with six columns.
+    ''' Setting CantidadMaximaTendencias later recreates it with the new size.
     ''' </summary>
     Private m_TablaTendencias As New Tabla(m_CantidadMaximaTendencias + 1, 6)
 #End Region
@@ -425,7 +425,7 @@ Public Class DTendencias
         Refresh()
     End Sub
     ''' <summary>
-    ''' Zooms every drawn analog axis in by one 1-2-5 step of |Max|, setting Max to the step and Min
+    ''' Zooms every drawn analog axis in by one 1-2-5 step of the larger of |Max| and |Min|, setting Max to the step and Min
     ''' to minus the step. A bound at 0 stays at 0, so one-sided scales stay one-sided. Example: ±50
     ''' becomes ±20, and 0..50 becomes 0..20.
     ''' </summary>
@@ -435,9 +435,9 @@ Public Class DTendencias
         For Each Unidad As String In m_EjesY.Keys
             Dim Eje As EjeY = CType(m_EjesY(Unidad), EjeY)
             If Eje.Dibujado And Not Eje.Digital Then
-                fEjes(i) = GetPreviusEscala(Math.Abs(Eje.Max) * Eje.KUnidad) / Eje.KUnidad
+                fEjes(i) = GetPreviusEscala(Math.Max(Math.Abs(Eje.Max), Math.Abs(Eje.Min)) * Eje.KUnidad) / Eje.KUnidad
                 ' If any axis cannot move, none is changed, so the axes stay in step.
-                If Eje.Max = fEjes(i) Then
+                If Math.Max(Math.Abs(Eje.Max), Math.Abs(Eje.Min)) = fEjes(i) Then
                     Exit Sub
                 End If
             End If
@@ -465,7 +465,7 @@ Public Class DTendencias
         For Each Unidad As String In m_EjesY.Keys
             Dim Eje As EjeY = CType(m_EjesY(Unidad), EjeY)
             If Eje.Dibujado And Not Eje.Digital Then
-                fEjes(i) = GetNextEscala(Math.Abs(Eje.Max) * Eje.KUnidad) / Eje.KUnidad
+                fEjes(i) = GetNextEscala(Math.Max(Math.Abs(Eje.Max), Math.Abs(Eje.Min)) * Eje.KUnidad) / Eje.KUnidad
                 If Eje.Max = fEjes(i) Then
                     Exit Sub
                 End If
@@ -643,7 +643,7 @@ Public Class DTendencias
     ''' Returns False for a series whose extremes are both zero, which includes one never given a
     ''' valid curve. With a modulo, the range snaps outward to multiples of it: 7..353 with modulo
     ''' 90 gives 0..360. Without one, SetEscala125 is used, anchored at 0 for one-sided data and
-    ''' symmetric at ±SetEscala125(Max) when the data crosses zero: -8..12 gives -20..20.
+    ''' symmetric at ±SetEscala125 of the larger magnitude when the data crosses zero: -8..12 gives -20..20.
     ''' </summary>
     Private Function GetTendenciaMaxMin(ByVal C As Tendencia, ByRef Maximo As Single, ByRef Minimo As Single, ByVal Modulo As Single) As Boolean
         Dim Max As Single = C.Maximo
@@ -661,7 +661,7 @@ Public Class DTendencias
                 Minimo = SetEscala125(Min)
                 Maximo = 0
             ElseIf Max > 0 And Min < 0 Then
-                If Min > Max Then Max = Min
+                If -Min > Max Then Max = -Min
                 Minimo = -SetEscala125(Max)
                 Maximo = SetEscala125(Max)
             End If
@@ -674,7 +674,7 @@ Public Class DTendencias
     Public Sub AjustarRango()
         BeginUpdate()
         Dim Und As String
-        For Each Und In m_EjesY.Keys
+        For Each Und In New ArrayList(m_EjesY.Keys)
             AjustarRango(Und)
         Next
         EndUpdate()
@@ -1001,7 +1001,7 @@ Public Class DTendencias
         Next
         For Each Name As String In m_EjesY.Keys
             Dim Y As EjeY = CType(m_EjesY(Name), EjeY)
-            If Not Y.Dibujado Then
+            If Not Y.Dibujado AndAlso UnidadEnTendencias(Name) Then
                 DibujarEje(g, Name, Y.Digital, Y.Min, Y.Max, Y.Modulo, i, Y.Width, CInt(H), Y.KUnidad)
                 Y.Dibujado = True
                 i -= Y.Width
@@ -1829,6 +1829,7 @@ Public Class DTendencias
         Set(ByVal Value As Integer)
             If m_CantidadMaximaTendencias = Value Then Exit Property
             m_CantidadMaximaTendencias = Value
+            m_TablaTendencias = New Tabla(m_CantidadMaximaTendencias + 1, 6)
             RaiseEvent OnDiagramaChanged()
         End Set
     End Property
@@ -3117,6 +3118,7 @@ Public Class DTendencias
                             CloseClipboard()
                         End If
                     End If
+                    If Not bResult Then DeleteEnhMetaFile(hEMF2)
                 End If
                 DeleteEnhMetaFile(hEMF)
             End If
@@ -3130,30 +3132,42 @@ Public Class DTendencias
     ''' </summary>
     Public Sub CopiarGrafico(ByVal tablas As Boolean)
         Preferencias.PreferenciasDeImpresion = True
-        Dim g As Graphics
+        Dim g As Graphics = Nothing
         Dim dpiX As Single, dpiY As Single
-        g = Me.CreateGraphics()
-        dpiX = g.DpiX
-        dpiY = g.DpiY
-        Dim hDC As IntPtr
-        hDC = g.GetHdc
-        Dim Mf As Imaging.Metafile
-        Dim Ggm As Graphics
+        Dim hDC As IntPtr = IntPtr.Zero
+        Dim Mf As Imaging.Metafile = Nothing
+        Dim Ggm As Graphics = Nothing
         Dim R As RectangleF
-        R = New RectangleF(0, 0, CInt(MF_WIDTH * dpiX / 25.4F), CInt(MF_HEIGHT * dpiY / 25.4F))
-        ' The screen device context sets the reference resolution of the metafile. It is released
-        ' only after drawing ends.
-        Mf = New Imaging.Metafile(hDC, R, Imaging.MetafileFrameUnit.Pixel)
-        Ggm = Graphics.FromImage(Mf)
-        Ggm.Clear(Color.White)
-        DibujarGrafico(Ggm, R, True, True, tablas)
-        Ggm.DrawRectangle(Pens.Black, R.X, R.Y, R.Width - 1, R.Height - 1)
-        ' Recording into the metafile ends when Ggm is disposed.
-        Ggm.Dispose()
-        g.ReleaseHdc(hDC)
-        g.Dispose()
-        ClipboardMetafileHelper.PutEnhMetafileOnClipboard(Me.Handle, Mf)
-        Preferencias.PreferenciasDeImpresion = False
+        Try
+            g = Me.CreateGraphics()
+            dpiX = g.DpiX
+            dpiY = g.DpiY
+            hDC = g.GetHdc
+            R = New RectangleF(0, 0, CInt(MF_WIDTH * dpiX / 25.4F), CInt(MF_HEIGHT * dpiY / 25.4F))
+            ' The screen device context sets the reference resolution of the metafile. It is released
+            ' only after drawing ends.
+            Mf = New Imaging.Metafile(hDC, R, Imaging.MetafileFrameUnit.Pixel)
+            Ggm = Graphics.FromImage(Mf)
+            Ggm.Clear(Color.White)
+            DibujarGrafico(Ggm, R, True, True, tablas)
+            Ggm.DrawRectangle(Pens.Black, R.X, R.Y, R.Width - 1, R.Height - 1)
+            ' Recording into the metafile ends when Ggm is disposed.
+            Ggm.Dispose()
+            Ggm = Nothing
+            g.ReleaseHdc(hDC)
+            hDC = IntPtr.Zero
+            g.Dispose()
+            g = Nothing
+            ClipboardMetafileHelper.PutEnhMetafileOnClipboard(Me.Handle, Mf)
+        Finally
+            If Ggm IsNot Nothing Then Ggm.Dispose()
+            If g IsNot Nothing Then
+                If Not hDC.Equals(IntPtr.Zero) Then g.ReleaseHdc(hDC)
+                g.Dispose()
+            End If
+            If Mf IsNot Nothing Then Mf.Dispose()
+            Preferencias.PreferenciasDeImpresion = False
+        End Try
     End Sub
 
     ''' <summary>
@@ -3168,6 +3182,7 @@ Public Class DTendencias
             End If
             s = s + Me.m_TablaSeleccionada.GetRTFString()
         End If
+        s = "{\rtf1\ansi{" + s
         s += "}"
         s += "}"
 
@@ -3195,6 +3210,7 @@ Public Class DTendencias
             End If
             s = s + Me.m_TablaCursores.GetRTFString()
         End If
+        s = "{\rtf1\ansi{" + s
         s += "}"
         s += "}"
         Dim d As System.Windows.Forms.DataObject = New System.Windows.Forms.DataObject()
