@@ -1469,6 +1469,7 @@ Public Class DTendenciasRT
         ' Definir variables locales.
         Pluma = New Pen(Color, LINE_WIDTH)
         Brush = New SolidBrush(Color)
+        Try
         ' Off-scale values are clamped to plus or minus 10 times the control height. This keeps
         ' the coordinates handed to GDI+ bounded while the line still leaves the plot at the right
         ' angle.
@@ -1526,7 +1527,7 @@ Public Class DTendenciasRT
 
         Diametro = D * 2
         If ST(I) Then
-            g.FillEllipse(New SolidBrush(Color), IniX - D, (VT(I) - Eje.Min) * factorY - D, Diametro, Diametro)
+            g.FillEllipse(Brush, IniX - D, (VT(I) - Eje.Min) * factorY - D, Diametro, Diametro)
         End If
 
         ' Calculo de las muestras a dibujar
@@ -1601,7 +1602,7 @@ Public Class DTendenciasRT
                                 Next
                             Next
                             Pluma.Width = 0.2
-                            g.FillClosedCurve(New SolidBrush(Color), Contorno)
+                            g.FillClosedCurve(Brush, Contorno)
                             g.DrawLines(Pluma, Contorno)
                         End If
                     End If
@@ -1668,13 +1669,17 @@ Public Class DTendenciasRT
                                 Next
                             Next
                             Pluma.Width = 0.2
-                            g.FillClosedCurve(New SolidBrush(Color), Contorno)
+                            g.FillClosedCurve(Brush, Contorno)
                             g.DrawLines(Pluma, Contorno)
                         End If
                     End If
                 End If
             Next
         End If
+        Finally
+            Pluma.Dispose()
+            Brush.Dispose()
+        End Try
     End Sub
 
     Private Function GetColorTrans(ByVal Clr As System.Drawing.Color, ByVal Imprimir As Boolean) As Color
@@ -1958,7 +1963,7 @@ Public Class DTendenciasRT
         If Tiempo < Idx OrElse Idx < Mult Then
             T = m_TiempoInicial.AddMilliseconds(Tiempo)
         Else
-            T = m_TiempoInicial.AddMilliseconds(IdxMin)
+            T = m_TiempoInicial.AddMilliseconds(Tiempo - Mult)
         End If
         Str = T.ToLongTimeString
         g.DrawString(Str, Preferencias.Fuente, Br, W, 3, Sf)
@@ -2693,8 +2698,8 @@ Public Class DTendenciasRT
             ' Solo si xp y xt estan 'antes' del cruce 60 -> 0
             ' DesdeP == HastaT, ninguno esta en imagen
             p2 = CInt(m_Xmin - 5 + (m_W * (xp - m_EjeXMin)) / (m_EjeXMax - m_EjeXMin))
-            If p2 < m_EjeXMin Then p2 = m_Xmin    ' Prevencion
-            If p2 < m_EjeXMax Then
+            If p2 < m_Xmin Then p2 = m_Xmin    ' Prevencion
+            If p2 < m_Xmax Then
                 ' Invalidar region.
                 p1 = m_Xmax
                 Me.Invalidate(New Rectangle(p2, m_Ymin, p1 - p2, m_Ymax - m_Ymin))
@@ -3165,20 +3170,31 @@ Public Class DTendenciasRT
 
         ' Make a Metafile and draw on it.
         hdc = dest_gr.GetHdc
-        mf_rec = New Rectangle(0, 0, CInt(MF_WIDTH * dpi_x / 25.4F), CInt(MF_HEIGHT * dpi_y / 25.4F))
-        mf = New Metafile(hdc, mf_rec, MetafileFrameUnit.Pixel)
-        mf_gr = Graphics.FromImage(mf)
-        mf_gr.Clear(System.Drawing.Color.White)
+        Try
+            mf_rec = New Rectangle(0, 0, CInt(MF_WIDTH * dpi_x / 25.4F), CInt(MF_HEIGHT * dpi_y / 25.4F))
+            mf = New Metafile(hdc, mf_rec, MetafileFrameUnit.Pixel)
+            Try
+                mf_gr = Graphics.FromImage(mf)
+                Try
+                    mf_gr.Clear(System.Drawing.Color.White)
 
-        DibujarGrafico(mf_gr, mf_rec, True, False, True)
-        mf_gr.DrawRectangle(System.Drawing.Pens.Black, mf_rec.X, mf_rec.Y, mf_rec.Width - 1, mf_rec.Height - 1)
-
-        ' Clean up.
-        mf_gr.Dispose()
-        dest_gr.ReleaseHdc(hdc)
-        dest_gr.Dispose()
+                    DibujarGrafico(mf_gr, mf_rec, True, False, True)
+                    mf_gr.DrawRectangle(System.Drawing.Pens.Black, mf_rec.X, mf_rec.Y, mf_rec.Width - 1, mf_rec.Height - 1)
+                Finally
+                    mf_gr.Dispose()
+                End Try
+            Catch
+                mf.Dispose()
+                Throw
+            End Try
+        Finally
+            ' Clean up.
+            dest_gr.ReleaseHdc(hdc)
+            dest_gr.Dispose()
+        End Try
 
         ClipboardMetafileHelper.PutEnhMetafileOnClipboard(Me.Handle, mf)
+        mf.Dispose()
     End Sub
 
 
