@@ -167,6 +167,7 @@ Partial Public Class FormConfig
             ' Only an accepted dialog that also reports changes marks this form as modified.
             If Ventana.Cambios Then ChangeSet()
         End If
+        Ventana.Dispose()
 
     End Sub
 
@@ -177,6 +178,7 @@ Partial Public Class FormConfig
              ' Any accepted colour dialog marks the form as modified, even if nothing was changed.
              ChangeSet()
         End If
+        Ventana.Dispose()
 
     End Sub
 
@@ -310,6 +312,7 @@ Partial Public Class FormConfig
         ' Applied before ShowDialog, which blocks until the server dialog closes.
         TopMostService.SetTopMost(Ventana)
         Ventana.ShowDialog()
+        Ventana.Dispose()
 
     End Sub
 
