@@ -271,12 +271,21 @@ Partial Public Class FormEntAnalogica
 
   Private Sub Aceptar()
 
-    ' Inputs stay locked and the wait cursor stays on until the dialog closes.
+    ' Inputs stay locked and the wait cursor stays on until the dialog closes, unless the
+    ' handler throws, in which case they are restored.
+    Dim PrevCursor As Cursor = Cursor
     GB_Alarmas.Enabled = False
     GB_Rango.Enabled = False
     Cursor = Cursors.WaitCursor
 
-    RaiseEvent OnConfigurarAlarmas()
+    Try
+      RaiseEvent OnConfigurarAlarmas()
+    Catch
+      GB_Alarmas.Enabled = True
+      GB_Rango.Enabled = True
+      Cursor = PrevCursor
+      Throw
+    End Try
 
   End Sub
 
