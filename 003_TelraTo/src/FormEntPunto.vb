@@ -252,6 +252,7 @@ Public Class FormEntPunto
             ' Activo el aceptar pq he hecho una medificación
             Me.B_Aceptar.Enabled = True
         End If
+        FEntDin.Dispose()
 
     End Sub
 
