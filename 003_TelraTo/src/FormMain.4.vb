@@ -158,7 +158,9 @@ Partial Public Class FormMain
             ' If the key is missing, RegKey is Nothing and the exception is caught. The same holds
             ' for any value other than Eng, Prt or Esp: the system culture stays in effect.
             RegKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\MAINTraq RealTime\Idioma")
-            Value = RegKey.GetValue("Idioma")
+            Using RegKey
+                Value = RegKey.GetValue("Idioma")
+            End Using
             If Value = "Eng" Then
                 System.Threading.Thread.CurrentThread.CurrentUICulture = New System.Globalization.CultureInfo("en")
                 Exit Sub
