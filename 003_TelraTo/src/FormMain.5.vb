@@ -98,6 +98,9 @@ Partial Public Class FormMain
                 End If
             End If
         Loop
+        CloseHandle(hTimer)
+        CloseHandle(Me.m_AlarmaEventHnd)
+        Marshal.FreeHGlobal(SoundEvent)
     End Sub
 #End Region
 
@@ -168,6 +171,8 @@ Partial Public Class FormMain
         Me.FEventos.Iniciar(Me.PanelMaquina.Servidor, Me.PanelMaquina.Maquina)
         TopMostService.SetTopMost(Me.FEventos)
         Me.FEventos.ShowDialog()
+        Me.FEventos.Dispose()
+        Me.FEventos = Nothing
     End Sub
 
     Private Sub FEventos_OnGetPermiso(ByVal MTQSrv As MTQServidor, ByVal Usuario As String, ByVal Permiso As MTQService.UserPermisos, ByRef Resultado As Boolean) Handles FEventos.OnGetPermiso
