@@ -59,9 +59,13 @@ Partial Public Class FormMain
         Dim Com As New FormComentarios
         TopMostService.SetTopMost(Com)
 
-        If Com.ShowDialog <> DialogResult.OK Then Exit Sub
+        If Com.ShowDialog <> DialogResult.OK Then
+            Com.Dispose()
+            Exit Sub
+        End If
 
         m_Comentario = Com.Comentarios
+        Com.Dispose()
 
         ' Checked a third time because the comment dialog is also modal.
         If MtqSrv.CxStatus <> MTQServidor.EstadoDeConexion.Conectado Then
@@ -117,9 +121,13 @@ Partial Public Class FormMain
         Dim Com As New FormComentarios
         TopMostService.SetTopMost(Com)
 
-        If Com.ShowDialog <> DialogResult.OK Then Exit Sub
+        If Com.ShowDialog <> DialogResult.OK Then
+            Com.Dispose()
+            Exit Sub
+        End If
 
         m_Comentario = Com.Comentarios
+        Com.Dispose()
 
         If MtqSrv.CxStatus <> MTQServidor.EstadoDeConexion.Conectado Then
             Activate()
