@@ -74,8 +74,8 @@ Public Class FormNetworks
 
     Private Sub ThreadStart()
         Try
-            ' If the search fails or returns False, the loading indicator stays visible and the
-            ' list stays empty.
+            ' If the search returns False, the loading indicator stays visible and the list
+            ' stays empty. If it fails, the indicator is hidden and the error is shown.
             If m_NS.GetNetwork Then
                 Try
                     ' Controls may only be touched on the UI thread, so the list is filled through
@@ -87,7 +87,14 @@ Public Class FormNetworks
                 End Try
             End If
         Catch ex As Exception
-
+            Try
+                Dim msg As String = ex.Message
+                Me.Invoke(New Action(Sub()
+                                         CL_Cargando.Hide()
+                                         MsgBox(msg, MsgBoxStyle.Exclamation)
+                                     End Sub))
+            Catch
+            End Try
         End Try
     End Sub
 
