@@ -342,6 +342,10 @@ Partial Public Class FormParametro
         sf.Alignment = StringAlignment.Far
         g.DrawString("270°", fnt, Brushes.Black, -Radio, 0, sf)
 
+        penEje.Dispose()
+        fnt.Dispose()
+        sf.Dispose()
+
     End Sub
 
     Private Sub DibujarPie(ByVal g As Graphics, _
@@ -372,7 +376,10 @@ Partial Public Class FormParametro
         ' GDI+ measures pie angles clockwise from 3 o'clock, so 90 is subtracted to start at the
         ' top. The sweep is wrapped to 0..359 so it is always clockwise. For example, initial 300
         ' and final 60 give a start of 210 and a sweep of 120.
-        g.FillPie(New SolidBrush(Color.FromArgb(192, Clr)), -Radio, -Radio, 2 * Radio, 2 * Radio, GetFase(AnguloInicial - 90), GetFase(AnguloFinal - AnguloInicial))
+        Using br As New SolidBrush(Color.FromArgb(192, Clr))
+            g.FillPie(br, -Radio, -Radio, 2 * Radio, 2 * Radio, GetFase(AnguloInicial - 90), GetFase(AnguloFinal - AnguloInicial))
+        End Using
+        pc.Dispose()
     End Sub
 
     Private Sub ChB_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChB_HighHigh.CheckedChanged, _
