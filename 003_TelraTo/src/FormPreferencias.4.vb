@@ -65,7 +65,7 @@ Partial Public Class FormPreferencias
     ''' before DrawBackground, so nothing is painted for them.
     ''' </summary>
     Private Sub CB_EstiloDiv_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles CB_EstiloDiv.DrawItem
-        Dim lapiz As New Pen(Color.Black, 2)
+        Using lapiz As New Pen(Color.Black, 2)
 
         If e.Index = 0 Then
             lapiz.DashStyle = DashStyle.Solid
@@ -81,6 +81,7 @@ Partial Public Class FormPreferencias
         ' The sample line is drawn 7 pixels below the item top, so it sits near the middle of an
         ' item about 14 pixels high.
         e.Graphics.DrawLine(lapiz, e.Bounds.X + 5, e.Bounds.Y + 7, e.Bounds.X + 50, e.Bounds.Y + 7)
+        End Using
     End Sub
 
     ''' <summary>
@@ -88,7 +89,7 @@ Partial Public Class FormPreferencias
     ''' setEstilo.
     ''' </summary>
     Private Sub CB_CursorEstilo_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles CB_CursorEstilo.DrawItem
-        Dim lapiz As New Pen(Color.Black, 2)
+        Using lapiz As New Pen(Color.Black, 2)
 
         If e.Index = 0 Then
             lapiz.DashStyle = DashStyle.Solid
@@ -102,6 +103,7 @@ Partial Public Class FormPreferencias
         e.DrawBackground()
         e.DrawFocusRectangle()
         e.Graphics.DrawLine(lapiz, e.Bounds.X + 5, e.Bounds.Y + 7, e.Bounds.X + 50, e.Bounds.Y + 7)
+        End Using
     End Sub
 
     ''' <summary>
@@ -109,7 +111,7 @@ Partial Public Class FormPreferencias
     ''' setEstilo.
     ''' </summary>
     Private Sub CB_CursorAuxEstilo_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles CB_CursorAuxEstilo.DrawItem
-        Dim lapiz As New Pen(Color.Black, 2)
+        Using lapiz As New Pen(Color.Black, 2)
 
         If e.Index = 0 Then
             lapiz.DashStyle = DashStyle.Solid
@@ -123,6 +125,7 @@ Partial Public Class FormPreferencias
         e.DrawBackground()
         e.DrawFocusRectangle()
         e.Graphics.DrawLine(lapiz, e.Bounds.X + 5, e.Bounds.Y + 7, e.Bounds.X + 50, e.Bounds.Y + 7)
+        End Using
     End Sub
 
     ''' <summary>
