@@ -227,6 +227,7 @@ Partial Public Class FormServidorPropiedades
         If FormGraficos.ShowDialog = DialogResult.OK Then
             TB_Host.Text = FormGraficos.Nombre
         End If
+        FormGraficos.Dispose()
         '
     End Sub
 
