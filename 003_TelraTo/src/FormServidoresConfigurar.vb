@@ -78,7 +78,7 @@ Public Class FormServidoresConfigurar
     End Sub
 
     Private Sub Nuevo()
-        Dim o As New FormServidorPropiedades
+        Using o As New FormServidorPropiedades
         TopMostService.SetTopMost(o)
         If o.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' The same Servidor object goes into both the service list and the view, so the
@@ -89,6 +89,7 @@ Public Class FormServidoresConfigurar
             LV_Servidores.EndUpdate()
             m_Change = True
         End If
+        End Using
     End Sub
     Private Sub Eliminar()
         ' An empty selection returns without asking anything.
@@ -124,7 +125,7 @@ Public Class FormServidoresConfigurar
     Private Sub VerPropiedades()
         If LV_Servidores.SelectedItems.Count = 1 Then
             Dim Item As ServidorItem = LV_Servidores.SelectedItems.Item(0)
-            Dim o As New FormServidorPropiedades(Item.Servidor)
+            Using o As New FormServidorPropiedades(Item.Servidor)
             TopMostService.SetTopMost(o)
             If o.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 LV_Servidores.BeginUpdate()
@@ -132,6 +133,7 @@ Public Class FormServidoresConfigurar
                 LV_Servidores.EndUpdate()
                 m_Change = True
             End If
+            End Using
         End If
     End Sub
 #Region " Controles "
