@@ -68,6 +68,7 @@ Public Class FormTiempo
       Else
         RB_Otro.Checked = True
         ' A preset leaves the picker untouched, so it keeps its previous span.
+        m_Tiempo = Value
         SetTiempo(Value)
       End If
     End Set
