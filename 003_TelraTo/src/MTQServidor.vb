@@ -339,7 +339,7 @@ Public Class MTQServidor
             ' Samples kept per item are TrendTime divided by the machine's period, with a floor of
             ' 10. For example 600 / 5 gives 120, while 600 / 120 gives 5, which is raised to 10.
             ' CInt rounds 600 / 7 = 85.7 to 86.
-            Dim CantM As Integer = CInt(m_TrendTime / Maq.PeriodoDeMedicion)
+            Dim CantM As Integer = CInt(m_TrendTime / Math.Max(Maq.PeriodoDeMedicion, 1))
             If CantM < 10 Then CantM = 10
             Dim TCol As New PanelTendencias.ColeccionDeTrendItems(Maq.PeriodoDeMedicion, CantM)
 
