@@ -92,6 +92,10 @@ Public Class PanelMaquina
     Private m_Offset As Integer = 0
     Private m_TotalLen As Integer
     Private m_Size As Integer
+    ''' <summary>
+    ''' True when a chunk arrived while the panel was hidden and must be requested again.
+    ''' </summary>
+    Private m_Pendiente As Boolean = False
 
 
 #End Region
@@ -437,6 +441,7 @@ Public Class PanelMaquina
         If m_M.ImagenSize > 0 Then
             m_TotalLen = m_M.ImagenSize
             m_Offset = 0
+            m_Pendiente = False
             ' The buffer holds exactly ImagenSize bytes, and each chunk is copied to its own
             ' offset.
             ReDim m_ImgBuffer(m_TotalLen - 1)
@@ -478,6 +483,7 @@ Public Class PanelMaquina
         '--- Valida mi Panel
         If Not Me.Visible Then
             P_Cargando.Show()
+            m_Pendiente = True
             Exit Sub
         End If
 
@@ -1750,6 +1756,14 @@ Public Class PanelMaquina
 
     Private Sub PanelMaquina_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         P_Cargando.Location = New Point(CInt((Me.Width - P_Cargando.Width) / 2), CInt((Me.Height - P_Cargando.Height) / 2))
+    End Sub
+
+    Private Sub PanelMaquina_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+        ' A chunk skipped while hidden is requested again once the panel is shown.
+        If Me.Visible AndAlso m_Pendiente Then
+            m_Pendiente = False
+            GetImageData()
+        End If
     End Sub
 
     Private Sub P_Historicos_OnGetTime(ByRef Ahora As Date) Handles P_Historicos.OnGetTime
