@@ -78,7 +78,7 @@ Partial Class PanelTendencias
         Public Sub New(ByVal ED As MEntradaDigital, ByVal Len As Integer)
             MyBase.New(Len)
             m_ED = ED
-            Me.Nombre = m_ED.Nombre
+            Me.Nombre = MsgService.GetMsg(m_ED.Nombre)
             Me.Unidad = " "
             Me.Digital = True
         End Sub
@@ -361,6 +361,7 @@ Partial Class PanelTendencias
             If F.ShowDialog() = DialogResult.OK Then
                 DTen.AjustarEscala(Unidad, F.EscMinimo / DTen.Ejes.Item(Unidad).KUnidad, F.EscMaximo / DTen.Ejes.Item(Unidad).KUnidad)
             End If
+            F.Dispose()
         Else
             Dim F As New FormEscalaFase(Unidad)
             F.EscMaximo = DTen.GetEscalaMax(Unidad)
@@ -368,6 +369,7 @@ Partial Class PanelTendencias
             If F.ShowDialog() = DialogResult.OK Then
                 DTen.AjustarEscala(Unidad, F.EscMinimo, F.EscMaximo)
             End If
+            F.Dispose()
         End If
     End Sub
     Private Sub AjustarEscalaUnd()
