@@ -1443,6 +1443,7 @@ Public Class ScreenViewer
 
             m_sf.Alignment = StringAlignment.Near
             g.DrawString(m_Unidad, F, brush, r2, m_sf)
+            If (Fb IsNot F) Then Fb.Dispose()
 
         End Sub
 
@@ -1457,6 +1458,7 @@ Public Class ScreenViewer
             ' The width is at least that of this sample number, so the box does not narrow when a
             ' shorter value arrives.
             Dim W3 As SizeF = g.MeasureString("888.88", fb)
+            If (fb IsNot F) Then fb.Dispose()
             Return Math.Max(W2, W3.Width)
         End Function
 
