@@ -50,18 +50,26 @@ Public Class StatusBarWithProgress
             Case EEstado.Rojo
                 ' The background is inset 2 pixels on every side of the control.
                 DibujarFondo(g, R.X + 2, R.Y + 2, R.Width - 4, R.Height - 4, Preferencias.ColorFondoPeligro, GetColorLight(Preferencias.ColorFondoPeligro))
-                g.DrawString(m_Texto, Font, New System.Drawing.SolidBrush(Preferencias.ColorFuentePeligro), R.X + R.Width / 2, R.Y + R.Height / 2, Format)
+                Using Br As New System.Drawing.SolidBrush(Preferencias.ColorFuentePeligro)
+                    g.DrawString(m_Texto, Font, Br, R.X + R.Width / 2, R.Y + R.Height / 2, Format)
+                End Using
             Case EEstado.Amarillo
                 DibujarFondo(g, R.X + 2, R.Y + 2, R.Width - 4, R.Height - 4, Preferencias.ColorFondoAlarma, GetColorLight(Preferencias.ColorFondoAlarma))
-                g.DrawString(m_Texto, Font, New System.Drawing.SolidBrush(Preferencias.ColorFuenteAlarma), R.X + R.Width / 2, R.Y + R.Height / 2, Format)
+                Using Br As New System.Drawing.SolidBrush(Preferencias.ColorFuenteAlarma)
+                    g.DrawString(m_Texto, Font, Br, R.X + R.Width / 2, R.Y + R.Height / 2, Format)
+                End Using
             Case EEstado.Verde
                 DibujarFondo(g, R.X + 2, R.Y + 2, R.Width - 4, R.Height - 4, Preferencias.ColorFondoNormal, GetColorLight(Preferencias.ColorFondoNormal))
-                g.DrawString(m_Texto, Font, New System.Drawing.SolidBrush(Preferencias.ColorFuenteNormal), R.X + R.Width / 2, R.Y + R.Height / 2, Format)
+                Using Br As New System.Drawing.SolidBrush(Preferencias.ColorFuenteNormal)
+                    g.DrawString(m_Texto, Font, Br, R.X + R.Width / 2, R.Y + R.Height / 2, Format)
+                End Using
             Case EEstado.Gris
                 DibujarFondo(g, R.X + 2, R.Y + 2, R.Width - 4, R.Height - 4, Preferencias.ColorFondoFalla, GetColorLight(Preferencias.ColorFondoFalla))
-                g.DrawString(m_Texto, Font, New System.Drawing.SolidBrush(Preferencias.ColorFuenteFalla), R.X + R.Width / 2, R.Y + R.Height / 2, Format)
+                Using Br As New System.Drawing.SolidBrush(Preferencias.ColorFuenteFalla)
+                    g.DrawString(m_Texto, Font, Br, R.X + R.Width / 2, R.Y + R.Height / 2, Format)
+                End Using
             Case Else
-                g.DrawString(m_Texto, Font, Brushes.Black, R.X + R.Width / 2, R.Y, Format)
+                g.DrawString(m_Texto, Font, Brushes.Black, R.X + R.Width / 2, R.Y + R.Height / 2, Format)
         End Select
     End Sub
     Private Sub DibujarFondo(ByVal G As Graphics, ByVal x As Single, ByVal y As Single, ByVal w As Single, ByVal h As Single, ByVal c1 As Color, ByVal c2 As Color)
@@ -76,6 +84,8 @@ Public Class StatusBarWithProgress
         P.CloseFigure()
         Dim B = New System.Drawing.SolidBrush(c1)
         G.FillPath(B, P)
+        B.Dispose()
+        P.Dispose()
     End Sub
     Private Function GetColorLight(ByVal Value As Color) As Color
         ' Each channel gains 128, capped at 255. For example, (200, 50, 0) becomes (255, 178,
