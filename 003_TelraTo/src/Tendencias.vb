@@ -583,9 +583,14 @@ Public Class Tendencias
 	End Sub
 	Private Sub HyperTrend_OnCambiarFechas() Handles HyperTrend.OnCambiarFechas
 		' Index 9 is Personalizado. Setting it fires SelectedIndexChanged, which opens the
-		' date dialog. This is skipped while requests are pending, because the combo is
-		' disabled then.
-		If Me.CB_Fecha.Enabled Then Me.CB_Fecha.SelectedIndex = 9 'Personalizado
+		' date dialog. When it is already selected, the dialog is opened directly. This is
+		' skipped while requests are pending, because the combo is disabled then.
+		If Not Me.CB_Fecha.Enabled Then Return
+		If Me.CB_Fecha.SelectedIndex = 9 Then
+			CambiarFecha(RangosDeFechas.Personalizado)
+		Else
+			Me.CB_Fecha.SelectedIndex = 9 'Personalizado
+		End If
 	End Sub
 #End Region
 #Region " Event Handlers "
