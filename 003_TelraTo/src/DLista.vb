@@ -984,6 +984,7 @@ Partial Public Class DLista
         g.ReleaseHdc(hDC)
         g.Dispose()
         ClipboardMetafileHelper.PutEnhMetafileOnClipboard(Me.Handle, Mf)
+        Mf.Dispose()
     End Sub
     Public Sub CopiarLista()
         Dim sb As Text.StringBuilder = New Text.StringBuilder

@@ -53,6 +53,7 @@ Public Class DTendenciasRT
                     bResult = hRes.Equals(hEMF2)
                     CloseClipboard()
                 End If
+                If Not bResult Then DeleteEnhMetaFile(hEMF2)
                 DeleteEnhMetaFile(hEMF)
             End If
             Return bResult

@@ -225,6 +225,9 @@ Partial Public Class FormEntRpm
             ' correction, and No closes it with Cancel.
             If MsgService.ShowMsg(ex.Message, vbNewLine & vbNewLine, "MsgBox_CntEdtQuestion", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical) = MsgBoxResult.Yes Then
                 Me.DialogResult = DialogResult.None
+                GB_Alarmas.Enabled = True
+                GB_Rango.Enabled = True
+                Me.Cursor = Cursors.Default
             Else
                 Me.DialogResult = DialogResult.Cancel
             End If

@@ -200,6 +200,9 @@ Partial Public Class FormParametro
             ' Cancel, which closes a modally shown form.
             If (MsgService.ShowMsg(ex.Message, vbCrLf & vbCrLf, "MsgBox_CntEdtQuestion", MsgBoxStyle.Critical + MsgBoxStyle.YesNo) = MsgBoxResult.Yes) Then
                 DialogResult = Windows.Forms.DialogResult.None
+                GB_Alarmas.Enabled = True
+                GB_Rango.Enabled = True
+                Cursor = Cursors.Default
             Else
                 DialogResult = Windows.Forms.DialogResult.Cancel
             End If
