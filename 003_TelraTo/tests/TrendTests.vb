@@ -219,7 +219,7 @@ Public Class TrendTests
     ''' <summary>
     ''' Axis scaling: auto scale rounds each end outward to 1-2-5 steps (10 % headroom) over the valid
     ''' samples, a modular axis to whole turns; auto range takes the declared range. History: Ver todo
-    ''' anchors one-sided data at 0.
+    ''' anchors one-sided data at 0; a new axis and the zoom follow the larger of both ends.
     ''' </summary>
     <Fact>
     Public Sub AxesFitTheirData()
@@ -244,6 +244,21 @@ Public Class TrendTests
             HT.AjustarRango("g")
             HT.AjustarEjesY()
             Assert.Equal({0.0F, 100.0F}, {HT.GetEscalaMin("g"), HT.GetEscalaMax("g")})
+        End Using
+        ' Data mostly below zero: the larger magnitude sets the axis and the zoom step.
+        Using HT As New DTendencias, B As New Drawing.Bitmap(600, 400), G As Drawing.Graphics = Drawing.Graphics.FromImage(B)
+            Dim C As New DTendencias.Tendencia, Fria As New DTendencias.Tendencia, Oculta As New DTendencias.Tendencia
+            C.Unidad = "mm/s" : C.SetCurva({-30.0F, 12.0F}, {#1/1/2024#, #1/2/2024#})
+            Fria.Unidad = "°C" : Fria.SetCurva({-30.0F, -5.0F}, {#1/1/2024#, #1/2/2024#})
+            Oculta.Unidad = "bar" : Oculta.Visible = False
+            HT.Tendencias.Add(C) : HT.Tendencias.Add(Fria) : HT.Tendencias.Add(Oculta)
+            For Each T As DTendencias.Tendencia In {C, Fria} : T.GetType().GetField("m_ColorIdx", NP).SetValue(T, 0) : Next
+            HT.SetFechas(#1/1/2024#, #1/2/2024#)
+            HT.Imprimir(G, New Drawing.RectangleF(0, 0, 600, 400))     ' makes and draws the axes
+            Assert.Equal({-50.0F, 50.0F}, {HT.GetEscalaMin("mm/s"), HT.GetEscalaMax("mm/s")})
+            HT.ZoomMas()
+            Assert.Equal({-20.0F, 0.0F}, {HT.GetEscalaMin("°C"), HT.GetEscalaMax("°C")})
+            HT.AjustarRango()       ' the hidden series' axis is remade while the units are walked
         End Using
     End Sub
 
