@@ -409,8 +409,8 @@ Public Class DTendenciasRT
     End Class
 
     ''' <summary>
-    ''' Sized once at construction from the initial limit of 10, giving 11 rows. Later changes to
-    ''' CantidadMaximaTendencias do not resize it.
+    ''' Sized at construction from the initial limit of 10, giving 11 rows. Setting
+    ''' CantidadMaximaTendencias later recreates it with the new size.
     ''' </summary>
     Private m_TablaTendencias As New Tabla(m_CantidadMaximaTendencias + 1, 3)
 
@@ -1999,6 +1999,7 @@ Public Class DTendenciasRT
         Set(ByVal Value As Integer)
             If m_CantidadMaximaTendencias = Value Then Return
             m_CantidadMaximaTendencias = Value
+            m_TablaTendencias = New Tabla(m_CantidadMaximaTendencias + 1, 3)
         End Set
     End Property
 
