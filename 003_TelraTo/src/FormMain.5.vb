@@ -124,7 +124,7 @@ Partial Public Class FormMain
                     ByVal Alarmas As ColeccionDeAlarmas)
         ' Only this Id feeds the main alarm list. Other lists go to the alarms form if it is open,
         ' and are dropped otherwise.
-        If (Id = 2000000100) Then
+        If (Id = QuestionId.QIdAlarmas) Then
             Me.ActualizarAlarmas(Sender, Id, Sender.FiltrarAlarmas(Alarmas))
         Else
             If (Not Me.FAlarmas Is Nothing) Then
@@ -392,7 +392,7 @@ Partial Public Class FormMain
     Private Sub ActualizarAlarmas(ByVal Sender As MTQServidor, ByVal id As Integer, ByVal Alarmas As ColeccionDeAlarmas)
         ' Same Id check as in MTQService_OnAlarmasList, so other alarm lists never change the main
         ' panel.
-        If id <> 2000000100 Then Exit Sub
+        If id <> QuestionId.QIdAlarmas Then Exit Sub
         Dim AL0 As ArrayList = New ArrayList()
         Dim RegAlr As RegAlarma
         Dim LRe As RegAlarmaItem

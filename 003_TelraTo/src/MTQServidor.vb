@@ -173,7 +173,7 @@ Public Class MTQServidor
         'Traigo alarmas
         If m_PanelDeAlarmasEnable = True AndAlso m_ValidServerTime = True Then
             'Solo traigo las no reconocidas del ultimo mes
-            m_MTQService.GetAlarmas(2000000100, 255, Nothing, 0, m_ServerTime.AddSeconds(1).AddMonths(-1), m_ServerTime.AddSeconds(1), 50)
+            m_MTQService.GetAlarmas(QuestionId.QIdAlarmas, 255, Nothing, 0, m_ServerTime.AddSeconds(1).AddMonths(-1), m_ServerTime.AddSeconds(1), 50)
         End If
     End Sub
     ' )
