@@ -352,21 +352,21 @@ Public Class DTendenciasRT
         Public Function GetRTFString() As String
             Dim Str As String = "\fs16\trowd\trgaph0\trleft0\trrh0"
             Dim TotalWidth As Integer = 10 * GetTotalWidth() + 200 * m_Col
-            Dim programString As Integer
+            Dim VisibleWidth As Integer
 
             Dim I, J As Integer
-            programString = 0
+            VisibleWidth = 0
             For J = 0 To m_Col - 1
                 If m_ColumnasVisibles(J) Then
-                    programString = programString + (10 * GetColWidth(J) + 200)
+                    VisibleWidth = VisibleWidth + (10 * GetColWidth(J) + 200)
                 End If
             Next
 
             Dim Incremento As Integer = 0
-            If TotalWidth <= programString Then
-                TotalWidth = programString
+            If TotalWidth <= VisibleWidth Then
+                TotalWidth = VisibleWidth
             Else
-                Incremento = CInt((TotalWidth - programString) / ColumnasVisiblesCount)
+                Incremento = CInt((TotalWidth - VisibleWidth) / ColumnasVisiblesCount)
             End If
 
             Str = Str & "\clbrdrt\brdrs" & " " & _
@@ -383,17 +383,17 @@ Public Class DTendenciasRT
             For I = 0 To m_Fil - 1
                 If m_FilasVisibles(I) Then
                     Str = Str & "\trowd\trgaph0\trleft0\trrh0"
-                    programString = 0
+                    VisibleWidth = 0
                     X = 0
                     For J = 0 To m_Col - 1
                         If m_ColumnasVisibles(J) Then
-                            programString += 10 * GetColWidth(J) + 200 + Incremento
+                            VisibleWidth += 10 * GetColWidth(J) + 200 + Incremento
                             Str = Str & _
                             "\clbrdrt\brdrs" & " " & _
                             "\clbrdrl\brdrs" & " " & _
                             "\clbrdrb\brdrs" & " " & _
                             "\clbrdrr\brdrs" & _
-                            " \cellx" & Math.Round(programString).ToString
+                            " \cellx" & Math.Round(VisibleWidth).ToString
                         End If
                     Next
                     For J = 0 To m_Col - 1

@@ -144,7 +144,7 @@ Partial Public Class FormParametro
 
     Private Sub B_Aceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_Aceptar.Click
 
-        Dim ordenaltarango As Boolean
+        Dim Resultado As Boolean
         Dim k As Single
 
         Try
@@ -153,12 +153,12 @@ Partial Public Class FormParametro
             CheckParametro()
 
             'Petición a los usuarios con permisos
-            ordenaltarango = False
-            RaiseEvent OnGetPermiso(ordenaltarango)
+            Resultado = False
+            RaiseEvent OnGetPermiso(Resultado)
 
             ' Without permission the click returns silently. The dialog stays open and nothing is
             ' written.
-            If Not ordenaltarango Then Exit Sub
+            If Not Resultado Then Exit Sub
 
             ' Values are written straight into m_P, before OnConfigurarAlarmas is raised.
             With m_P
