@@ -1471,212 +1471,212 @@ Public Class DTendenciasRT
         Pluma = New Pen(Color, LINE_WIDTH)
         Brush = New SolidBrush(Color)
         Try
-        ' Off-scale values are clamped to plus or minus 10 times the control height. This keeps
-        ' the coordinates handed to GDI+ bounded while the line still leaves the plot at the right
-        ' angle.
-        MaxAbovePenWidth = 10 * Me.Height
-        StepAnterior = -10 * Me.Height
-        TotalHeight = m_EjeXMax - m_EjeXMin  ' Altura del area accesible del grafico.
+            ' Off-scale values are clamped to plus or minus 10 times the control height. This keeps
+            ' the coordinates handed to GDI+ bounded while the line still leaves the plot at the right
+            ' angle.
+            MaxAbovePenWidth = 10 * Me.Height
+            StepAnterior = -10 * Me.Height
+            TotalHeight = m_EjeXMax - m_EjeXMin  ' Altura del area accesible del grafico.
 
-        If T Is m_TendenciaSeleccionada Then
-            Pluma.Width = LINE_WIDTH_SELECTED
-        End If
+            If T Is m_TendenciaSeleccionada Then
+                Pluma.Width = LINE_WIDTH_SELECTED
+            End If
 
-        ' Extension del area del grafico en puntos horizontales.
-        ItemsN = CInt(Math.Ceiling((Largo * TotalHeight) / m_Tiempo))
+            ' Extension del area del grafico en puntos horizontales.
+            ItemsN = CInt(Math.Ceiling((Largo * TotalHeight) / m_Tiempo))
 
-        ' Muestras mínimas para graficar, las consecutivas serán omitidas
-        ItemsBlanco = CInt(Math.Ceiling((Largo * TotalHeight) / (m_Tiempo * BLANK_SIZE)))
+            ' Muestras mínimas para graficar, las consecutivas serán omitidas
+            ItemsBlanco = CInt(Math.Ceiling((Largo * TotalHeight) / (m_Tiempo * BLANK_SIZE)))
 
-        ' Los puntos mínimos a dibujar a cada lado de la línea
-        PuntosNegDesde = CInt(Math.Ceiling((Largo * TotalHeight) / (m_Tiempo * W)))
-        PuntosNegDesde = 2 * PuntosNegDesde
+            ' Los puntos mínimos a dibujar a cada lado de la línea
+            PuntosNegDesde = CInt(Math.Ceiling((Largo * TotalHeight) / (m_Tiempo * W)))
+            PuntosNegDesde = 2 * PuntosNegDesde
 
-        ' Variables para los efectos de recorte (clipping region).
-        Dim Clip As RectangleF
-        Dim VIX As Long
-        Dim VFX As Long
+            ' Variables para los efectos de recorte (clipping region).
+            Dim Clip As RectangleF
+            Dim VIX As Long
+            Dim VFX As Long
 
-        Clip = g.ClipBounds
-        ' Converts the paint clip, which is in plot pixels, back to sweep time. Partial
-        ' invalidations then only rebuild the samples they cover.
-        VIX = CLng(m_EjeXMin + ((Clip.Left * TotalHeight) / W))
-        VFX = CLng(m_EjeXMin + ((Clip.Right * TotalHeight) / W))
-        If VIX < m_EjeXMin Then VIX = m_EjeXMin
-        If VFX > m_EjeXMax Then VFX = m_EjeXMax
+            Clip = g.ClipBounds
+            ' Converts the paint clip, which is in plot pixels, back to sweep time. Partial
+            ' invalidations then only rebuild the samples they cover.
+            VIX = CLng(m_EjeXMin + ((Clip.Left * TotalHeight) / W))
+            VFX = CLng(m_EjeXMin + ((Clip.Right * TotalHeight) / W))
+            If VIX < m_EjeXMin Then VIX = m_EjeXMin
+            If VFX > m_EjeXMax Then VFX = m_EjeXMax
 
-        ' Indices de conversion de tiempo a muestras.
-        I1 = CLng(Math.Floor((VIX * Largo) / m_Tiempo) - PuntosNegDesde)
-        I = T.m_Index Mod Largo
-        ' The previous sweep resumes only after the blank gap, and the gap is never less than 2
-        ' samples.
-        I2 = I + Math.Max(2, ItemsBlanco)
-        Fin = CLng(Math.Ceiling((VFX * Largo) / m_Tiempo) + PuntosNegDesde)
+            ' Indices de conversion de tiempo a muestras.
+            I1 = CLng(Math.Floor((VIX * Largo) / m_Tiempo) - PuntosNegDesde)
+            I = T.m_Index Mod Largo
+            ' The previous sweep resumes only after the blank gap, and the gap is never less than 2
+            ' samples.
+            I2 = I + Math.Max(2, ItemsBlanco)
+            Fin = CLng(Math.Ceiling((VFX * Largo) / m_Tiempo) + PuntosNegDesde)
 
-        If I1 < 0 Then I1 = 0
-        ' Fin may equal Largo; the Mod Largo in the loops wraps that last slot back to 0.
-        If Fin > Largo Then Fin = Largo
+            If I1 < 0 Then I1 = 0
+            ' Fin may equal Largo; the Mod Largo in the loops wraps that last slot back to 0.
+            If Fin > Largo Then Fin = Largo
 
-        ' Calcular tiempo de inicio visible de I 
-        TotalWidth = CLng((m_Tiempo * I) / Largo)
-        Dim IniX As Integer
-        IniX = CInt((W * (TotalWidth - m_EjeXMin)) / TotalHeight)
+            ' Calcular tiempo de inicio visible de I 
+            TotalWidth = CLng((m_Tiempo * I) / Largo)
+            Dim IniX As Integer
+            IniX = CInt((W * (TotalWidth - m_EjeXMin)) / TotalHeight)
 
-        ' Dibujar el punto medio.
-        D = 3
-        If Imprimir Then D = 1
+            ' Dibujar el punto medio.
+            D = 3
+            If Imprimir Then D = 1
 
-        Diametro = D * 2
-        If ST(I) Then
-            g.FillEllipse(Brush, IniX - D, (VT(I) - Eje.Min) * factorY - D, Diametro, Diametro)
-        End If
+            Diametro = D * 2
+            If ST(I) Then
+                g.FillEllipse(Brush, IniX - D, (VT(I) - Eje.Min) * factorY - D, Diametro, Diametro)
+            End If
 
-        ' Calculo de las muestras a dibujar
-        If I1 > T.m_BufferLen Then Exit Sub
-        If Fin < 0 Then Exit Sub
+            ' Calculo de las muestras a dibujar
+            If I1 > T.m_BufferLen Then Exit Sub
+            If Fin < 0 Then Exit Sub
 
-        If Fin <= I1 Then Exit Sub
+            If Fin <= I1 Then Exit Sub
 
-        If I > Fin Then I = Fin
-        If I2 < I1 Then I2 = I1
+            If I > Fin Then I = Fin
+            If I2 < I1 Then I2 = I1
 
-        If I > I1 Then
-            ' Dep1 is advanced inside the loop to the end of each run. The For then steps once
-            ' more, passing over the sample that ended the run, which was either invalid or beyond
-            ' I.
-            For Dep1 = I1 To I
-                If ST(Dep1 Mod Largo) = True Then
-                    Dep2 = Dep1
-                    Ultimo = Dep1
-                    Dep1 = Dep1 + 1
-                    While Dep1 <= I
-                        If ST(Dep1 Mod Largo) = False Then Exit While
-                        Ultimo = Ultimo + 1
+            If I > I1 Then
+                ' Dep1 is advanced inside the loop to the end of each run. The For then steps once
+                ' more, passing over the sample that ended the run, which was either invalid or beyond
+                ' I.
+                For Dep1 = I1 To I
+                    If ST(Dep1 Mod Largo) = True Then
+                        Dep2 = Dep1
+                        Ultimo = Dep1
                         Dep1 = Dep1 + 1
-                    End While
+                        While Dep1 <= I
+                            If ST(Dep1 Mod Largo) = False Then Exit While
+                            Ultimo = Ultimo + 1
+                            Dep1 = Dep1 + 1
+                        End While
 
-                    If (Ultimo - Dep2) > 0 Then
+                        If (Ultimo - Dep2) > 0 Then
 
-                        ' Creación del arreglo de puntos.
-                        Dim Points(CInt(Ultimo - Dep2)) As PointF
-                        Dim IMuestra As Long = Dep2
+                            ' Creación del arreglo de puntos.
+                            Dim Points(CInt(Ultimo - Dep2)) As PointF
+                            Dim IMuestra As Long = Dep2
 
-                        For J = 0 To Points.Length - 1
-                            ' Tiempo de cada punto.
-                            TotalWidth = CLng((m_Tiempo * IMuestra) / Largo)
-                            ' Calculo de Ptx e Pty
-                            Points(J).X = (W * (TotalWidth - m_EjeXMin)) / TotalHeight
-                            Points(J).Y = (VT(IMuestra Mod Largo) - Eje.Min) * factorY
-                            If Points(J).Y > MaxAbovePenWidth Then Points(J).Y = MaxAbovePenWidth
-                            If Points(J).Y < StepAnterior Then Points(J).Y = StepAnterior
-                            IMuestra = IMuestra + 1
-                        Next
-
-                        ' Below 4800 visible samples every point is drawn. Above that, each run
-                        ' collapses into a filled band of per-bucket maxima and minima.
-                        If ItemsN < 2 * CANT_PUNTOS Then
-                            Try
-                                g.DrawLines(Pluma, Points)
-                            Catch ex As Exception
-                            End Try
-                        Else
-                            ' Reducción de puntos: máximo y mínimo de cada tramo.
-                            Salto = CInt(Math.Floor(T.m_BufferLen / CANT_PUNTOS))
-                            Tramos = CInt(Math.Ceiling(Points.Length / Salto))
-                            ' Contorno holds the upper envelope forward in its first half and the
-                            ' lower envelope backward in its second half. The two together make
-                            ' one closed outline. Example: Salto 4 and a 10-point run give 3
-                            ' buckets and 6 outline points.
-                            Dim Contorno(2 * Tramos - 1) As PointF
-
-                            For J = 0 To Tramos - 1
-                                Opuesto = Contorno.Length - J - 1
-                                Inicio = J * Salto
-                                Final = Inicio + Salto
-                                If Final > Points.Length Then Final = Points.Length
-                                Contorno(J) = Points(Inicio)
-                                Contorno(Opuesto) = Points(Inicio)
-
-                                For M = Inicio + 1 To Final - 1
-                                    If Points(M).Y > Contorno(J).Y Then Contorno(J) = Points(M)
-                                    If Points(M).Y < Contorno(Opuesto).Y Then Contorno(Opuesto) = Points(M)
-                                Next
+                            For J = 0 To Points.Length - 1
+                                ' Tiempo de cada punto.
+                                TotalWidth = CLng((m_Tiempo * IMuestra) / Largo)
+                                ' Calculo de Ptx e Pty
+                                Points(J).X = (W * (TotalWidth - m_EjeXMin)) / TotalHeight
+                                Points(J).Y = (VT(IMuestra Mod Largo) - Eje.Min) * factorY
+                                If Points(J).Y > MaxAbovePenWidth Then Points(J).Y = MaxAbovePenWidth
+                                If Points(J).Y < StepAnterior Then Points(J).Y = StepAnterior
+                                IMuestra = IMuestra + 1
                             Next
-                            Pluma.Width = 0.2
-                            g.FillClosedCurve(Brush, Contorno)
-                            g.DrawLines(Pluma, Contorno)
+
+                            ' Below 4800 visible samples every point is drawn. Above that, each run
+                            ' collapses into a filled band of per-bucket maxima and minima.
+                            If ItemsN < 2 * CANT_PUNTOS Then
+                                Try
+                                    g.DrawLines(Pluma, Points)
+                                Catch ex As Exception
+                                End Try
+                            Else
+                                ' Reducción de puntos: máximo y mínimo de cada tramo.
+                                Salto = CInt(Math.Floor(T.m_BufferLen / CANT_PUNTOS))
+                                Tramos = CInt(Math.Ceiling(Points.Length / Salto))
+                                ' Contorno holds the upper envelope forward in its first half and the
+                                ' lower envelope backward in its second half. The two together make
+                                ' one closed outline. Example: Salto 4 and a 10-point run give 3
+                                ' buckets and 6 outline points.
+                                Dim Contorno(2 * Tramos - 1) As PointF
+
+                                For J = 0 To Tramos - 1
+                                    Opuesto = Contorno.Length - J - 1
+                                    Inicio = J * Salto
+                                    Final = Inicio + Salto
+                                    If Final > Points.Length Then Final = Points.Length
+                                    Contorno(J) = Points(Inicio)
+                                    Contorno(Opuesto) = Points(Inicio)
+
+                                    For M = Inicio + 1 To Final - 1
+                                        If Points(M).Y > Contorno(J).Y Then Contorno(J) = Points(M)
+                                        If Points(M).Y < Contorno(Opuesto).Y Then Contorno(Opuesto) = Points(M)
+                                    Next
+                                Next
+                                Pluma.Width = 0.2
+                                g.FillClosedCurve(Brush, Contorno)
+                                g.DrawLines(Pluma, Contorno)
+                            End If
                         End If
                     End If
-                End If
-            Next
-        End If
+                Next
+            End If
 
-        ' The second pass is only for a buffer that has wrapped at least once. Before that, slots
-        ' past the write position hold no samples from this sweep.
-        If T.m_Index < T.m_BufferLen Then Return
-        If I2 < Fin Then
-            For Dep1 = I2 To Fin
-                If ST(Dep1 Mod Largo) = True Then
-                    Dep2 = Dep1
-                    Ultimo = Dep1
-                    Dep1 = Dep1 + 1
-                    While Dep1 <= Fin
-                        If ST(Dep1 Mod Largo) = False Then Exit While
-                        Ultimo = Ultimo + 1
+            ' The second pass is only for a buffer that has wrapped at least once. Before that, slots
+            ' past the write position hold no samples from this sweep.
+            If T.m_Index < T.m_BufferLen Then Return
+            If I2 < Fin Then
+                For Dep1 = I2 To Fin
+                    If ST(Dep1 Mod Largo) = True Then
+                        Dep2 = Dep1
+                        Ultimo = Dep1
                         Dep1 = Dep1 + 1
-                    End While
+                        While Dep1 <= Fin
+                            If ST(Dep1 Mod Largo) = False Then Exit While
+                            Ultimo = Ultimo + 1
+                            Dep1 = Dep1 + 1
+                        End While
 
-                    If (Ultimo - Dep2) > 0 Then
-                        ' Creación del arreglo de puntos.
-                        Dim Points(CInt(Ultimo - Dep2)) As PointF
-                        Dim IMuestra As Integer
-                        IMuestra = CInt(Dep2)
+                        If (Ultimo - Dep2) > 0 Then
+                            ' Creación del arreglo de puntos.
+                            Dim Points(CInt(Ultimo - Dep2)) As PointF
+                            Dim IMuestra As Integer
+                            IMuestra = CInt(Dep2)
 
-                        For J = 0 To Points.Length - 1
-                            ' Tiempo de cada punto.
-                            TotalWidth = CLng((m_Tiempo * IMuestra) / T.m_BufferLen)
-                            ' Calculo de Xpto e Ypto
-                            Points(J).X = (W * (TotalWidth - m_EjeXMin)) / TotalHeight
-                            Points(J).Y = (VT(IMuestra Mod Largo) - Eje.Min) * factorY
+                            For J = 0 To Points.Length - 1
+                                ' Tiempo de cada punto.
+                                TotalWidth = CLng((m_Tiempo * IMuestra) / T.m_BufferLen)
+                                ' Calculo de Xpto e Ypto
+                                Points(J).X = (W * (TotalWidth - m_EjeXMin)) / TotalHeight
+                                Points(J).Y = (VT(IMuestra Mod Largo) - Eje.Min) * factorY
 
-                            If Points(J).Y > MaxAbovePenWidth Then Points(J).Y = MaxAbovePenWidth
-                            If Points(J).Y < StepAnterior Then Points(J).Y = StepAnterior
+                                If Points(J).Y > MaxAbovePenWidth Then Points(J).Y = MaxAbovePenWidth
+                                If Points(J).Y < StepAnterior Then Points(J).Y = StepAnterior
 
-                            IMuestra = IMuestra + 1
-                        Next
-
-                        If ItemsN < 2 * CANT_PUNTOS Then
-                            Try
-                                g.DrawLines(Pluma, Points)
-                            Catch ex As Exception
-                            End Try
-                        Else
-                            ' Reducción de puntos: máximo y mínimo de cada tramo.
-                            Salto = CInt(Math.Floor(T.m_BufferLen / CANT_PUNTOS))
-                            Tramos = CInt(Math.Ceiling(Points.Length / Salto))
-                            Dim Contorno(2 * Tramos - 1) As PointF
-
-                            For J = 0 To Tramos - 1
-                                Opuesto = Contorno.Length - J - 1
-                                Inicio = J * Salto
-                                Final = Inicio + Salto
-                                If Final > Points.Length Then Final = Points.Length
-                                Contorno(J) = Points(Inicio)
-                                Contorno(Opuesto) = Points(Inicio)
-
-                                For M = Inicio + 1 To Final - 1
-                                    If Points(M).Y > Contorno(J).Y Then Contorno(J) = Points(M)
-                                    If Points(M).Y < Contorno(Opuesto).Y Then Contorno(Opuesto) = Points(M)
-                                Next
+                                IMuestra = IMuestra + 1
                             Next
-                            Pluma.Width = 0.2
-                            g.FillClosedCurve(Brush, Contorno)
-                            g.DrawLines(Pluma, Contorno)
+
+                            If ItemsN < 2 * CANT_PUNTOS Then
+                                Try
+                                    g.DrawLines(Pluma, Points)
+                                Catch ex As Exception
+                                End Try
+                            Else
+                                ' Reducción de puntos: máximo y mínimo de cada tramo.
+                                Salto = CInt(Math.Floor(T.m_BufferLen / CANT_PUNTOS))
+                                Tramos = CInt(Math.Ceiling(Points.Length / Salto))
+                                Dim Contorno(2 * Tramos - 1) As PointF
+
+                                For J = 0 To Tramos - 1
+                                    Opuesto = Contorno.Length - J - 1
+                                    Inicio = J * Salto
+                                    Final = Inicio + Salto
+                                    If Final > Points.Length Then Final = Points.Length
+                                    Contorno(J) = Points(Inicio)
+                                    Contorno(Opuesto) = Points(Inicio)
+
+                                    For M = Inicio + 1 To Final - 1
+                                        If Points(M).Y > Contorno(J).Y Then Contorno(J) = Points(M)
+                                        If Points(M).Y < Contorno(Opuesto).Y Then Contorno(Opuesto) = Points(M)
+                                    Next
+                                Next
+                                Pluma.Width = 0.2
+                                g.FillClosedCurve(Brush, Contorno)
+                                g.DrawLines(Pluma, Contorno)
+                            End If
                         End If
                     End If
-                End If
-            Next
-        End If
+                Next
+            End If
         Finally
             Pluma.Dispose()
             Brush.Dispose()

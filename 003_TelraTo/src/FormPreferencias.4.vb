@@ -67,20 +67,20 @@ Partial Public Class FormPreferencias
     Private Sub CB_EstiloDiv_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles CB_EstiloDiv.DrawItem
         Using lapiz As New Pen(Color.Black, 2)
 
-        If e.Index = 0 Then
-            lapiz.DashStyle = DashStyle.Solid
-        ElseIf e.Index = 1 Then
-            lapiz.DashStyle = DashStyle.Dash
-        ElseIf e.Index = 2 Then
-            lapiz.DashStyle = DashStyle.Dot
-        Else
-            Exit Sub
-        End If
-        e.DrawBackground()
-        e.DrawFocusRectangle()
-        ' The sample line is drawn 7 pixels below the item top, so it sits near the middle of an
-        ' item about 14 pixels high.
-        e.Graphics.DrawLine(lapiz, e.Bounds.X + 5, e.Bounds.Y + 7, e.Bounds.X + 50, e.Bounds.Y + 7)
+            If e.Index = 0 Then
+                lapiz.DashStyle = DashStyle.Solid
+            ElseIf e.Index = 1 Then
+                lapiz.DashStyle = DashStyle.Dash
+            ElseIf e.Index = 2 Then
+                lapiz.DashStyle = DashStyle.Dot
+            Else
+                Exit Sub
+            End If
+            e.DrawBackground()
+            e.DrawFocusRectangle()
+            ' The sample line is drawn 7 pixels below the item top, so it sits near the middle of an
+            ' item about 14 pixels high.
+            e.Graphics.DrawLine(lapiz, e.Bounds.X + 5, e.Bounds.Y + 7, e.Bounds.X + 50, e.Bounds.Y + 7)
         End Using
     End Sub
 
@@ -91,18 +91,18 @@ Partial Public Class FormPreferencias
     Private Sub CB_CursorEstilo_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles CB_CursorEstilo.DrawItem
         Using lapiz As New Pen(Color.Black, 2)
 
-        If e.Index = 0 Then
-            lapiz.DashStyle = DashStyle.Solid
-        ElseIf e.Index = 1 Then
-            lapiz.DashStyle = DashStyle.Dash
-        ElseIf e.Index = 2 Then
-            lapiz.DashStyle = DashStyle.Dot
-        Else
-            Exit Sub
-        End If
-        e.DrawBackground()
-        e.DrawFocusRectangle()
-        e.Graphics.DrawLine(lapiz, e.Bounds.X + 5, e.Bounds.Y + 7, e.Bounds.X + 50, e.Bounds.Y + 7)
+            If e.Index = 0 Then
+                lapiz.DashStyle = DashStyle.Solid
+            ElseIf e.Index = 1 Then
+                lapiz.DashStyle = DashStyle.Dash
+            ElseIf e.Index = 2 Then
+                lapiz.DashStyle = DashStyle.Dot
+            Else
+                Exit Sub
+            End If
+            e.DrawBackground()
+            e.DrawFocusRectangle()
+            e.Graphics.DrawLine(lapiz, e.Bounds.X + 5, e.Bounds.Y + 7, e.Bounds.X + 50, e.Bounds.Y + 7)
         End Using
     End Sub
 
@@ -113,18 +113,18 @@ Partial Public Class FormPreferencias
     Private Sub CB_CursorAuxEstilo_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles CB_CursorAuxEstilo.DrawItem
         Using lapiz As New Pen(Color.Black, 2)
 
-        If e.Index = 0 Then
-            lapiz.DashStyle = DashStyle.Solid
-        ElseIf e.Index = 1 Then
-            lapiz.DashStyle = DashStyle.Dash
-        ElseIf e.Index = 2 Then
-            lapiz.DashStyle = DashStyle.Dot
-        Else
-            Exit Sub
-        End If
-        e.DrawBackground()
-        e.DrawFocusRectangle()
-        e.Graphics.DrawLine(lapiz, e.Bounds.X + 5, e.Bounds.Y + 7, e.Bounds.X + 50, e.Bounds.Y + 7)
+            If e.Index = 0 Then
+                lapiz.DashStyle = DashStyle.Solid
+            ElseIf e.Index = 1 Then
+                lapiz.DashStyle = DashStyle.Dash
+            ElseIf e.Index = 2 Then
+                lapiz.DashStyle = DashStyle.Dot
+            Else
+                Exit Sub
+            End If
+            e.DrawBackground()
+            e.DrawFocusRectangle()
+            e.Graphics.DrawLine(lapiz, e.Bounds.X + 5, e.Bounds.Y + 7, e.Bounds.X + 50, e.Bounds.Y + 7)
         End Using
     End Sub
 

@@ -79,16 +79,16 @@ Public Class FormServidoresConfigurar
 
     Private Sub Nuevo()
         Using o As New FormServidorPropiedades
-        TopMostService.SetTopMost(o)
-        If o.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            ' The same Servidor object goes into both the service list and the view, so the
-            ' Contains and Remove calls in Eliminar can find it.
-            ServidorService.Servidores.Add(o.Servidor)
-            LV_Servidores.BeginUpdate()
-            LV_Servidores.Items.Add(New ServidorItem(o.Servidor))
-            LV_Servidores.EndUpdate()
-            m_Change = True
-        End If
+            TopMostService.SetTopMost(o)
+            If o.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                ' The same Servidor object goes into both the service list and the view, so the
+                ' Contains and Remove calls in Eliminar can find it.
+                ServidorService.Servidores.Add(o.Servidor)
+                LV_Servidores.BeginUpdate()
+                LV_Servidores.Items.Add(New ServidorItem(o.Servidor))
+                LV_Servidores.EndUpdate()
+                m_Change = True
+            End If
         End Using
     End Sub
     Private Sub Eliminar()
@@ -126,13 +126,13 @@ Public Class FormServidoresConfigurar
         If LV_Servidores.SelectedItems.Count = 1 Then
             Dim Item As ServidorItem = LV_Servidores.SelectedItems.Item(0)
             Using o As New FormServidorPropiedades(Item.Servidor)
-            TopMostService.SetTopMost(o)
-            If o.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                LV_Servidores.BeginUpdate()
-                Item.SetItem()
-                LV_Servidores.EndUpdate()
-                m_Change = True
-            End If
+                TopMostService.SetTopMost(o)
+                If o.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                    LV_Servidores.BeginUpdate()
+                    Item.SetItem()
+                    LV_Servidores.EndUpdate()
+                    m_Change = True
+                End If
             End Using
         End If
     End Sub
