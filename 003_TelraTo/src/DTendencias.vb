@@ -425,9 +425,9 @@ Public Class DTendencias
         Refresh()
     End Sub
     ''' <summary>
-    ''' Zooms every drawn analog axis in by one 1-2-5 step of the larger of |Max| and |Min|, setting Max to the step and Min
-    ''' to minus the step. A bound at 0 stays at 0, so one-sided scales stay one-sided. Example: ±50
-    ''' becomes ±20, and 0..50 becomes 0..20.
+    ''' Zooms every drawn analog axis in by one 1-2-5 step of the larger of |Max| and |Min|, setting
+    ''' Max to the step and Min to minus the step. A bound at 0 stays at 0, so one-sided scales stay
+    ''' one-sided. Example: ±50 becomes ±20, and 0..50 becomes 0..20.
     ''' </summary>
     Public Sub ZoomMas()
         Dim fEjes(m_EjesY.Count) As Single
@@ -643,7 +643,8 @@ Public Class DTendencias
     ''' Returns False for a series whose extremes are both zero, which includes one never given a
     ''' valid curve. With a modulo, the range snaps outward to multiples of it: 7..353 with modulo
     ''' 90 gives 0..360. Without one, SetEscala125 is used, anchored at 0 for one-sided data and
-    ''' symmetric at ±SetEscala125 of the larger magnitude when the data crosses zero: -8..12 gives -20..20.
+    ''' symmetric at ±SetEscala125 of the larger magnitude when the data crosses zero: -8..12 gives
+    ''' -20..20.
     ''' </summary>
     Private Function GetTendenciaMaxMin(ByVal C As Tendencia, ByRef Maximo As Single, ByRef Minimo As Single, ByVal Modulo As Single) As Boolean
         Dim Max As Single = C.Maximo
@@ -3144,8 +3145,8 @@ Public Class DTendencias
             dpiY = g.DpiY
             hDC = g.GetHdc
             R = New RectangleF(0, 0, CInt(MF_WIDTH * dpiX / 25.4F), CInt(MF_HEIGHT * dpiY / 25.4F))
-            ' The screen device context sets the reference resolution of the metafile. It is released
-            ' only after drawing ends.
+            ' The screen device context sets the reference resolution of the metafile. It is
+            ' released only after drawing ends.
             Mf = New Imaging.Metafile(hDC, R, Imaging.MetafileFrameUnit.Pixel)
             Ggm = Graphics.FromImage(Mf)
             Ggm.Clear(Color.White)

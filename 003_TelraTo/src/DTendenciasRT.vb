@@ -1472,8 +1472,8 @@ Public Class DTendenciasRT
         Brush = New SolidBrush(Color)
         Try
             ' Off-scale values are clamped to plus or minus 10 times the control height. This keeps
-            ' the coordinates handed to GDI+ bounded while the line still leaves the plot at the right
-            ' angle.
+            ' the coordinates handed to GDI+ bounded while the line still leaves the plot at the
+            ' right angle.
             MaxAbovePenWidth = 10 * Me.Height
             StepAnterior = -10 * Me.Height
             TotalHeight = m_EjeXMax - m_EjeXMin  ' Altura del area accesible del grafico.
@@ -1542,8 +1542,8 @@ Public Class DTendenciasRT
 
             If I > I1 Then
                 ' Dep1 is advanced inside the loop to the end of each run. The For then steps once
-                ' more, passing over the sample that ended the run, which was either invalid or beyond
-                ' I.
+                ' more, passing over the sample that ended the run, which was either invalid or
+                ' beyond I.
                 For Dep1 = I1 To I
                     If ST(Dep1 Mod Largo) = True Then
                         Dep2 = Dep1
@@ -1583,10 +1583,10 @@ Public Class DTendenciasRT
                                 ' Reducción de puntos: máximo y mínimo de cada tramo.
                                 Salto = CInt(Math.Floor(T.m_BufferLen / CANT_PUNTOS))
                                 Tramos = CInt(Math.Ceiling(Points.Length / Salto))
-                                ' Contorno holds the upper envelope forward in its first half and the
-                                ' lower envelope backward in its second half. The two together make
-                                ' one closed outline. Example: Salto 4 and a 10-point run give 3
-                                ' buckets and 6 outline points.
+                                ' Contorno holds the upper envelope forward in its first half and
+                                ' the lower envelope backward in its second half. The two together
+                                ' make one closed outline. Example: Salto 4 and a 10-point run give
+                                ' 3 buckets and 6 outline points.
                                 Dim Contorno(2 * Tramos - 1) As PointF
 
                                 For J = 0 To Tramos - 1
@@ -1611,8 +1611,8 @@ Public Class DTendenciasRT
                 Next
             End If
 
-            ' The second pass is only for a buffer that has wrapped at least once. Before that, slots
-            ' past the write position hold no samples from this sweep.
+            ' The second pass is only for a buffer that has wrapped at least once. Before that,
+            ' slots past the write position hold no samples from this sweep.
             If T.m_Index < T.m_BufferLen Then Return
             If I2 < Fin Then
                 For Dep1 = I2 To Fin
