@@ -88,10 +88,9 @@ Public Class FormNetworks
             End If
         Catch ex As Exception
             Try
-                Dim msg As String = ex.Message
                 Me.Invoke(New Action(Sub()
                                          CL_Cargando.Hide()
-                                         MsgBox(msg, MsgBoxStyle.Exclamation)
+                                         MsgBox(ex.Message, MsgBoxStyle.Exclamation)
                                      End Sub))
             Catch
             End Try
