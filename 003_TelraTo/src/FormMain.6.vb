@@ -56,16 +56,13 @@ Partial Public Class FormMain
             Exit Sub
         End If
 
-        Dim Com As New FormComentarios
-        TopMostService.SetTopMost(Com)
+        Using Com As New FormComentarios
+            TopMostService.SetTopMost(Com)
 
-        If Com.ShowDialog <> DialogResult.OK Then
-            Com.Dispose()
-            Exit Sub
-        End If
+            If Com.ShowDialog <> DialogResult.OK Then Exit Sub
 
-        m_Comentario = Com.Comentarios
-        Com.Dispose()
+            m_Comentario = Com.Comentarios
+        End Using
 
         ' Checked a third time because the comment dialog is also modal.
         If MtqSrv.CxStatus <> MTQServidor.EstadoDeConexion.Conectado Then
@@ -118,16 +115,13 @@ Partial Public Class FormMain
             Exit Sub
         End If
 
-        Dim Com As New FormComentarios
-        TopMostService.SetTopMost(Com)
+        Using Com As New FormComentarios
+            TopMostService.SetTopMost(Com)
 
-        If Com.ShowDialog <> DialogResult.OK Then
-            Com.Dispose()
-            Exit Sub
-        End If
+            If Com.ShowDialog <> DialogResult.OK Then Exit Sub
 
-        m_Comentario = Com.Comentarios
-        Com.Dispose()
+            m_Comentario = Com.Comentarios
+        End Using
 
         If MtqSrv.CxStatus <> MTQServidor.EstadoDeConexion.Conectado Then
             Activate()
