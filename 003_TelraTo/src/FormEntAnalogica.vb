@@ -202,6 +202,9 @@ Partial Public Class FormEntAnalogica
       ' Yes keeps the dialog open for correction; No cancels and closes it.
       If MsgService.ShowMsg(excep.Message, vbCrLf & vbCrLf, "MsgBox_CntEdtQuestion", vbCritical + vbYesNo) = vbYes Then
         DialogResult = Windows.Forms.DialogResult.None
+        GB_Alarmas.Enabled = True
+        GB_Rango.Enabled = True
+        Cursor = Cursors.Default
       Else
         DialogResult = Windows.Forms.DialogResult.Cancel
       End If
@@ -271,21 +274,13 @@ Partial Public Class FormEntAnalogica
 
   Private Sub Aceptar()
 
-    ' Inputs stay locked and the wait cursor stays on until the dialog closes, unless the
-    ' handler throws, in which case they are restored.
-    Dim PrevCursor As Cursor = Cursor
+    ' Inputs stay locked and the wait cursor stays on until the dialog closes, or until the user
+    ' keeps it open after a failure.
     GB_Alarmas.Enabled = False
     GB_Rango.Enabled = False
     Cursor = Cursors.WaitCursor
 
-    Try
-      RaiseEvent OnConfigurarAlarmas()
-    Catch
-      GB_Alarmas.Enabled = True
-      GB_Rango.Enabled = True
-      Cursor = PrevCursor
-      Throw
-    End Try
+    RaiseEvent OnConfigurarAlarmas()
 
   End Sub
 
