@@ -3,6 +3,7 @@
 ''' state, and bits 5-7 are ignored. Example: 21 = 16 + 4 + 1 gives Funcionando, Alarma and
 ''' FallaInst.
 ''' </summary>
+<Serializable()> _
 Public Class MaqStatus
     Private m_Estado As Byte
 

@@ -3,6 +3,7 @@
 ''' (32) is InstTrp, bit 6 (64) is ValorValido and bit 7 (128) is FallaInst. Example: 98 = 64 + 32 +
 ''' 2 gives AlarmaHighHigh with InstTrp and ValorValido set.
 ''' </summary>
+<Serializable()> _
 Public Class VarStatus
 
     Public m_Estado As Byte

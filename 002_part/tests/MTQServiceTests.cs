@@ -157,6 +157,7 @@ namespace DalnolixMTQOnLine.Tests
 			Assert.True(m.Estado.FallaInst);
 			Assert.Equal((1, 2), ((int)m.Estado.Alarma, (int)m.Estado.Proceso));
 			Assert.Equal(1, (int)m_S.Maquinas[1].Estado.Proceso);
+			new System.Runtime.Serialization.Formatters.Binary.BinaryFormatter().Serialize(Stream.Null, m);   // a machine, state and inputs, can be sent or kept
 
 			// Unasked variable states, then a server time to know they were taken.
 			m_P.Send(EST_VARIABLES, 0, 0, w => { w.Write((short)7); w.Write((short)2); w.Write((byte)128); w.Write((byte)0); });
