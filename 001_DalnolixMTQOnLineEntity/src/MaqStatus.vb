@@ -47,9 +47,9 @@ Public Class MaqStatus
         Sin_Senal = Indeterminada
         Ausente = Parada
         Presente = Funcionando
-        ' The group map's names: No shows the process-present text, Si the process-absent one.
-        No = Funcionando
-        Si = Parada
+        ' The group map's names: Si, a process is running; No, none is.
+        Si = Funcionando
+        No = Parada
     End Enum
 
 End Class

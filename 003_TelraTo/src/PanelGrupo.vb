@@ -52,10 +52,10 @@ Public Class PanelGrupo
                 If Not m_CdP Is Nothing Then
 
                     Select Case m_M.Estado.Proceso
-                        Case Dalnolix.MTQOnLine.Entity.MaqStatus.EMaqEdProceso.No
+                        Case Dalnolix.MTQOnLine.Entity.MaqStatus.EMaqEdProceso.Si
                             m_CdP.TextoIndex = 0
 
-                        Case Dalnolix.MTQOnLine.Entity.MaqStatus.EMaqEdProceso.Si
+                        Case Dalnolix.MTQOnLine.Entity.MaqStatus.EMaqEdProceso.No
                             m_CdP.TextoIndex = 1
 
                         Case Else
