@@ -545,7 +545,7 @@ Partial Public Class FormMain
         '
         'TimerCx
         '
-        Me.TimerCx.Interval = ANCHO_COL_FECHA
+        Me.TimerCx.Interval = 200
         '
         'P_ToolBar
         '

@@ -41,7 +41,7 @@ Partial Public Class FormMain
     Private Sub AlarmaSonoraMotor()
         If Me.m_AlarmaSilenciada Then
             ' Counts down in milliseconds by one timer interval per call. For example, a 30 s
-            ' silence is 30000 ms, which is 60 calls at a 500 ms interval.
+            ' silence is 30000 ms, which is 150 calls at the 200 ms interval.
             Me.m_AlarmaSilenceTick = (Me.m_AlarmaSilenceTick - Me.TimerCx.Interval)
             If (Me.m_AlarmaSilenceTick <= 0) Then
                 Me.m_AlarmaSilenciada = False
