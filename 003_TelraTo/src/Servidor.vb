@@ -79,7 +79,7 @@ Public Class ServidorData
         Dim S As Servidor = New Servidor
 
         S.Usuario = Ini.GetStringValue("Usuario", "")
-        S.Password = Ini.GetStringValue("Password", "")
+        S.Password = Desproteger(Ini.GetStringValue("Password", ""))
         ' A missing name falls back to the section number. For example, index 2 becomes
         ' "Servidor#3".
         S.Nombre = Ini.GetStringValue("Nombre", "Servidor#" & (Index + 1).ToString)
@@ -103,7 +103,7 @@ Public Class ServidorData
     Public Sub SetServidor(ByVal S As Servidor, ByVal Index As Integer)
         Ini.Seccion = "SERVIDOR#" & (Index + 1).ToString
         Ini.SaveProp("Usuario", S.Usuario)
-        Ini.SaveProp("Password", S.Password)
+        Ini.SaveProp("Password", Proteger(S.Password))
         Ini.SaveProp("Nombre", S.Nombre)
         Ini.SaveProp("Detalle", S.Detalle)
         Ini.SaveProp("HostName", S.HostName)
@@ -113,6 +113,22 @@ Public Class ServidorData
         Ini.SaveProp("MaquinaInicialEnable", S.MaquinaInicialEnable)
         Ini.SaveProp("MaquinaInicialNombre", S.MaquinaInicialNombre)
     End Sub
+
+    ''' <summary>
+    ''' The password is stored encrypted for the current user (DPAPI), in Base64. A value that is
+    ''' no such encryption, as in a file written by hand, is read as the plain password.
+    ''' </summary>
+    Private Shared Function Proteger(ByVal Password As String) As String
+        Return Convert.ToBase64String(Security.Cryptography.ProtectedData.Protect(Text.Encoding.UTF8.GetBytes(Password), Nothing, Security.Cryptography.DataProtectionScope.CurrentUser))
+    End Function
+
+    Private Shared Function Desproteger(ByVal Valor As String) As String
+        Try
+            Return Text.Encoding.UTF8.GetString(Security.Cryptography.ProtectedData.Unprotect(Convert.FromBase64String(Valor), Nothing, Security.Cryptography.DataProtectionScope.CurrentUser))
+        Catch ex As Exception
+            Return Valor
+        End Try
+    End Function
 
 End Class
 

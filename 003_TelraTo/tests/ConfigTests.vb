@@ -169,6 +169,8 @@ Public Class ConfigTests
             Dim D As New ServidorData
             Assert.Equal({1, Srv.Port}, {D.GetCantidadDeServidores(), D.GetServidor(0).HostPort})
             Assert.Equal("Planta de prueba", D.GetServidor(0).Nombre)
+            Assert.Equal("admin", D.GetServidor(0).Password)   ' stored encrypted, not as the text
+            Assert.DoesNotContain("Password=admin", IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "TelraTo.ini")))
         End Using
         For i = 0 To Casos.Length - 1 : Assert.True(Texto(i, Casos(i).Split("|"c)(5)), Msgs(i)) : Next
         Assert.Equal(MTQServidor.EstadoDeConexion.Conectado, Estado)
